@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PicPrintShotcut As FlyerCreator.PictureBoxClass
+    Friend WithEvents DeleteMainToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RClickMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReloadImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MoveToFrontToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveForwardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SetAsBackgroundToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImageEditorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuMainRightClick As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RemoveBackgroundToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblAppVersion As System.Windows.Forms.Label
+    Friend WithEvents PageSetupDialog1 As System.Windows.Forms.PageSetupDialog
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents docToPrint As System.Drawing.Printing.PrintDocument
+    Friend WithEvents ApplyMaskToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveMaskToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblLoading As System.Windows.Forms.Label
+    Friend WithEvents lblNoPrinter As System.Windows.Forms.Label
+    Friend WithEvents picProgressLoading As System.Windows.Forms.PictureBox
+    Friend WithEvents LanguageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblLocation As System.Windows.Forms.Label
+    Friend WithEvents btnLoadTemplates As System.Windows.Forms.Button
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnImageOption As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ImagePropertyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnMask As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnIEditor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnAddtext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRemove As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblLayers As System.Windows.Forms.Label
+    Friend WithEvents GrpImgEnhance As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents GrpText As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents CollapsableGroup1 As EvleTix.CollapsableGroup
+    Friend WithEvents lblTextAlign As System.Windows.Forms.Label
+    Friend WithEvents rdoRightAlign As System.Windows.Forms.RadioButton
+    Friend WithEvents txtUpdateText As System.Windows.Forms.TextBox
+    Friend WithEvents rdoCenterAlign As System.Windows.Forms.RadioButton
+End Class
