@@ -220,7 +220,7 @@ Public Class Form1
 
             ' The target folder must already exist; any failure is swallowed and the caller still
             ' receives the file name.
-            bmpCapture.Save(Environment.GetEnvironmentVariable("SystemDrive") & Environment.GetEnvironmentVariable("HOMEPATH") & "\Easy Flyer Creator\CurrentFlyer\" + strMapFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            bmpCapture.Save(Environment.GetEnvironmentVariable("SystemDrive") & Environment.GetEnvironmentVariable("HOMEPATH") & "/Easy Flyer Creator/CurrentFlyer/" + strMapFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
             bmpCapture.Dispose()
 
         Catch ex As Exception
