@@ -10,6 +10,10 @@ Public Class dlgDynamicTextWizard
     ''' fallback. ShowRecipients reuses it for the ".udl" type.
     ''' </summary>
     Private TextLine As String = ""
+    ''' <summary>
+    ''' The recipients read from a text or CSV file, for ShowRecipients.
+    ''' </summary>
+    Private dtTextRecipients As DataTable
 
 #Region "Page load/unload handlers"
     ''' <summary>
@@ -138,6 +142,36 @@ Public Class dlgDynamicTextWizard
             ' .txt, .tab and .doc files are all read as tab-delimited text.
             txtTab2DataTable(strDataSourcePath, ControlChars.Tab, False)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads the comma-separated file at strDataSourcePath as the recipients list.
+    ''' </summary>
+    Friend Sub CSV2DataTable(ByVal FirstRowIsHeader As Boolean)
+        txtTab2DataTable(strDataSourcePath, ","c, FirstRowIsHeader)
+    End Sub
+
+    ''' <summary>
+    ''' Reads a delimited text file as the recipients list, one recipient a line; a field in double
+    ''' quotes may hold the delimiter. With FirstRowIsHeader the first line names the columns,
+    ''' otherwise they are F1, F2, ... as the OLE DB text driver names them.
+    ''' </summary>
+    Friend Sub txtTab2DataTable(ByVal DataSourcePath As String, ByVal Delimiter As Char, ByVal FirstRowIsHeader As Boolean)
+        dtTextRecipients = New DataTable("SelectedTable")
+        Using parser As New FileIO.TextFieldParser(DataSourcePath)
+            parser.SetDelimiters(Delimiter)
+            parser.HasFieldsEnclosedInQuotes = True
+            Dim isHeader As Boolean = FirstRowIsHeader
+            While Not parser.EndOfData
+                Dim fields As String() = parser.ReadFields()
+                For i As Integer = dtTextRecipients.Columns.Count To fields.Length - 1
+                    dtTextRecipients.Columns.Add(If(isHeader, fields(i), "F" & (i + 1)))
+                Next
+                If Not isHeader Then dtTextRecipients.Rows.Add(fields)
+                isHeader = False
+            End While
+        End Using
+        ShowRecipients(False)
     End Sub
 
     Private Sub btnEditRecipientList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditRecipientList.Click
@@ -410,6 +444,16 @@ Public Class dlgDynamicTextWizard
             dtRecipientsCopy = dtRecipients.Copy
 
             DataSetSelectTable.Dispose()
+        ElseIf strDataSourceType = ".csv" Or strDataSourceType = ".txt" Or strDataSourceType = ".tab" Or strDataSourceType = ".doc" Then
+            If frmMailMergeRecipients.Created Then
+                KillOldInstance = True
+                frmMailMergeRecipients.Close()
+            End If
+            frmMailMergeRecipients.GrdMailMergeRecipients.DataSource = Nothing
+            frmMailMergeRecipients.GrdMailMergeRecipients.DataSource = dtTextRecipients
+            dtRecipients = dtTextRecipients
+            dtRecipientsCopy.Clear()
+            dtRecipientsCopy = dtRecipients.Copy
         ElseIf strDataSourceType = "OutlookContacts" Then
             DataTableOutlookContacts = New DataTable("OutlookContacts")
             DataTableOutlookContacts.Columns.Add(New DataColumn("Last"))

@@ -76,6 +76,18 @@ Public Class frmMailMergeRecipients
 
 #Region "Procedures"
 
+    ''' <summary>
+    ''' Lists the recipients' columns as the wizard's merge fields, keeping the field selected there.
+    ''' </summary>
+    Private Sub Load_MailMergeDBFields()
+        Dim selectedField As Object = dlgDynamicTextWizard.lstBoxMergeFields.SelectedItem
+        dlgDynamicTextWizard.lstBoxMergeFields.Items.Clear()
+        For Each column As DataColumn In dtRecipientsCopy.Columns
+            dlgDynamicTextWizard.lstBoxMergeFields.Items.Add(column.Caption)
+        Next
+        dlgDynamicTextWizard.lstBoxMergeFields.SelectedItem = selectedField
+    End Sub
+
     Private Sub SelectAllChkBox(ByVal ActiveVal As Boolean)
         Dim CheckBoxVal As Integer = 0
         ' Stored as 1 or 0; CBool reads any nonzero value as ticked.

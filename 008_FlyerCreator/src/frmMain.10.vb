@@ -7,7 +7,6 @@ Imports FlyerCreator.Telbetec.UtilityLibrary.Controls
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Const SEE_MASK_INVOKELIST As Integer = 12
 
 #Region "Zooming"
 

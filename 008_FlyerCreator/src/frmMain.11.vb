@@ -46,7 +46,7 @@ Partial Public Class frmMain
                 myFontStyles = FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline
             End If
 
-            Dim fntMyFont As Font = New Font(selectedFontName, selectedFontSize, myFontStyles)
+            Dim fntMyFont As System.Drawing.Font = New System.Drawing.Font(selectedFontName, selectedFontSize, myFontStyles)
             Dim strText As String
             ' Text source, in priority order: the copied control when pasting, otherwise the
             ' update box or the entry box. A blank or whitespace-only entry becomes a single space
@@ -400,7 +400,7 @@ Partial Public Class frmMain
     ''' Fills a bitmap the size of the selected control with the shadow colour, at full opacity, and
     ''' puts it in pic. The same bitmap is also returned, so pic and the caller share one instance.
     ''' </summary>
-    Private Function ImageShadowEffect1(ByVal pic As PictureBoxEx) As Image
+    Private Function ImageShadowEffect1(ByVal pic As PictureBoxEx) As System.Drawing.Image
         Try
             ' With nothing selected, the busy cursor and loading indicators are cleared and the
             ' function returns Nothing.

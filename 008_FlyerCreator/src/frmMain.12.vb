@@ -18,7 +18,6 @@ Partial Public Class frmMain
     ''' <summary>
     ''' SaveFlyer uses this as Tag index 12, the AccessibleName entry.
     ''' </summary>
-    Const SEE_MASK_INVOKELIST As Integer = 12
 #End Region
 #Region "Functions"
 

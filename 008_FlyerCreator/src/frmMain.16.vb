@@ -12,7 +12,6 @@ Imports System.Security.Cryptography
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Const PBT_APMPOWERSTATUSCHANGE As Integer = 10
 
     Private Sub ImageBorderEffect()
         ChangeOccurred = True

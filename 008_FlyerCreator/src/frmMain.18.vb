@@ -17,8 +17,6 @@ Imports TorraToControlLib.ImageMemoryStream
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Const PBT_APMPOWERSTATUSCHANGE As Integer = 10
-    Private Const SEE_MASK_INVOKELIST As Integer = 12
 
     '***************************************************************************************
     'Description: Function to enhance text on a flyer by applying values from effects group

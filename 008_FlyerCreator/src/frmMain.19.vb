@@ -13,7 +13,6 @@ Partial Public Class frmMain
 
 #Region " Globle Variables Declaration "
 
-    Private Const SEE_MASK_INVOKELIST As Integer = 12
 
 #End Region
 

@@ -17,7 +17,6 @@ Partial Public Class frmMain
 
 #Region "Picureboxes Handling Events"
 
-    Const SEE_MASK_INVOKELIST As Integer = 12
 
     Private Sub PicPrintShotcut_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PicPrintShotcut.DragDrop
         ' Only the first dropped file is used. Its lowercased extension counts as supported if it

@@ -31,7 +31,7 @@ Partial Public Class frmMain
 
 
 #Region "Mail Merge Declarations"
-    Private txtText As New TextBox
+    Friend txtText As New TextBox
 #End Region
 
 #Region "File Options"
@@ -168,6 +168,7 @@ Partial Public Class frmMain
     Dim SingleDocInOnePage As Boolean = False
 
     Dim blnFormMaximized As Boolean = False                       'Remember form status'
+    Dim rectRestoreBounds As System.Drawing.Rectangle
 
 #Region "Printing"
 
@@ -491,7 +492,7 @@ Partial Public Class frmMain
     Dim picCount As Integer = 0
     Dim CopyCount As Integer = 0
     Dim NewTextCtrl As Boolean = False
-    Dim SubTypeParameters As String = ""
+    Friend SubTypeParameters As String = ""
     Dim PluginEditMode As Boolean = False
 #End Region
 #End Region

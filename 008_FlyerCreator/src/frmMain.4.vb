@@ -68,6 +68,21 @@ Partial Public Class frmMain
         mnuMaximize_Click(sender, e)
     End Sub
 
+    ''' <summary>
+    ''' Maximizes the borderless window to the working area, or restores the bounds it had before.
+    ''' </summary>
+    Private Sub mnuMaximize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMaximize.Click
+        If blnFormMaximized Then
+            Me.Bounds = rectRestoreBounds
+            blnFormMaximized = False
+        Else
+            rectRestoreBounds = Me.Bounds
+            Me.Bounds = Screen.FromControl(Me).WorkingArea
+            blnFormMaximized = True
+        End If
+        mnuMaximize.Checked = blnFormMaximized
+    End Sub
+
     Private Sub frmMain_HelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
         Try
             If currentGroup = "grpLayout" Then

@@ -7,8 +7,6 @@ Partial Public Class frmMain
 #Region "WINAPI"
 
     'Used when moving the form without title bar
-    Private Declare Function SendMessage Lib "User32" Alias "SendMessageA" (ByVal hWnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As Long) As Integer
-    Private Declare Sub ReleaseCapture Lib "User32" Alias "ReleaseCapture" ()
 
 #End Region
 

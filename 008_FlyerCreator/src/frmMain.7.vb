@@ -407,7 +407,9 @@ Partial Public Class frmMain
             ' An opaque white background is laid down before the page is encoded as JPEG.
             G.Clear(Color.White)
             G.DrawImage(pageimage, New Rectangle(0, 0, PrintPages(CurPrintPage).PhysicalSize.Width, PrintPages(CurPrintPage).PhysicalSize.Height), New Rectangle(0, 0, PrintPages(CurPrintPage).Image.Width, PrintPages(CurPrintPage).Image.Height), GraphicsUnit.Pixel)
-            itextImage = iTextSharp.text.Image.GetInstance(Imagecreation, ImageFormat.Jpeg)
+            Dim jpeg As New MemoryStream()
+            Imagecreation.Save(jpeg, ImageFormat.Jpeg)
+            itextImage = iTextSharp.text.Image.GetInstance(jpeg.ToArray())
             itextImage.ScaleAbsolute(PrintPages(CurPrintPage).PhysicalSize.Width, PrintPages(CurPrintPage).PhysicalSize.Height)
 
             Try

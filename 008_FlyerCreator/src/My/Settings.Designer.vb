@@ -1,0 +1,241 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace My
+	
+	<Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
+	 Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "10.0.0.0"),  _
+	 Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+	Partial Friend NotInheritable Class MySettings
+		Inherits Global.System.Configuration.ApplicationSettingsBase
+		
+		Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()),MySettings)
+		
+#Region "My.Settings Auto-Save Functionality"
+#If _MyType = "WindowsForms" Then
+		Private Shared addedHandler As Boolean
+
+		Private Shared addedHandlerLockObject As New Object
+
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+		Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
+			If My.Application.SaveMySettingsOnExit Then
+				My.Settings.Save()
+			End If
+		End Sub
+#End If
+#End Region
+		
+		Public Shared ReadOnly Property [Default]() As MySettings
+			Get
+				
+#If _MyType = "WindowsForms" Then
+				   If Not addedHandler Then
+						SyncLock addedHandlerLockObject
+							If Not addedHandler Then
+								AddHandler My.Application.Shutdown, AddressOf AutoSaveSettings
+								addedHandler = True
+							End If
+						End SyncLock
+					End If
+#End If
+				Return defaultInstance
+			End Get
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("English")>  _
+		Public Property CurrLanguage() As String
+			Get
+				Return CType(Me("CurrLanguage"),String)
+			End Get
+			Set
+				Me("CurrLanguage") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("FLGBD5K3")>  _
+		Public Property HDSerial() As String
+			Get
+				Return CType(Me("HDSerial"),String)
+			End Get
+			Set
+				Me("HDSerial") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("YGGWiA+4dMBc2FW08hLUzFZLGS52unLrhQoj/bQwiu0=")>  _
+		Public Property AppLicNumber() As String
+			Get
+				Return CType(Me("AppLicNumber"),String)
+			End Get
+			Set
+				Me("AppLicNumber") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+		Public Property CD() As Integer
+			Get
+				Return CType(Me("CD"),Integer)
+			End Get
+			Set
+				Me("CD") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property AppMaximized() As Boolean
+			Get
+				Return CType(Me("AppMaximized"),Boolean)
+			End Get
+			Set
+				Me("AppMaximized") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("944")>  _
+		Public Property AppWidth() As Integer
+			Get
+				Return CType(Me("AppWidth"),Integer)
+			End Get
+			Set
+				Me("AppWidth") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("702")>  _
+		Public Property AppHeight() As Integer
+			Get
+				Return CType(Me("AppHeight"),Integer)
+			End Get
+			Set
+				Me("AppHeight") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+		Public Property AppLeft() As Integer
+			Get
+				Return CType(Me("AppLeft"),Integer)
+			End Get
+			Set
+				Me("AppLeft") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+		Public Property AppTop() As Integer
+			Get
+				Return CType(Me("AppTop"),Integer)
+			End Get
+			Set
+				Me("AppTop") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+		Public Property TemplatePath() As String
+			Get
+				Return CType(Me("TemplatePath"),String)
+			End Get
+			Set
+				Me("TemplatePath") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+		Public Property FTPServer() As String
+			Get
+				Return CType(Me("FTPServer"),String)
+			End Get
+			Set
+				Me("FTPServer") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+		Public Property UserName() As String
+			Get
+				Return CType(Me("UserName"),String)
+			End Get
+			Set
+				Me("UserName") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+		Public Property Password() As String
+			Get
+				Return CType(Me("Password"),String)
+			End Get
+			Set
+				Me("Password") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+		Public Property FileName() As String
+			Get
+				Return CType(Me("FileName"),String)
+			End Get
+			Set
+				Me("FileName") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18740/Service.asmx")>  _
+		Public ReadOnly Property Easy_Flyer_Creator_com_velnevan_www_Service() As String
+			Get
+				Return CType(Me("Easy_Flyer_Creator_com_velnevan_www_Service"),String)
+			End Get
+		End Property
+	End Class
+End Namespace
+
+Namespace My
+	
+	<Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+	 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+	 Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+	Friend Module MySettingsProperty
+		
+		<Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+		Friend ReadOnly Property Settings() As Global.FlyerCreator.My.MySettings
+			Get
+				Return Global.FlyerCreator.My.MySettings.Default
+			End Get
+		End Property
+	End Module
+End Namespace
