@@ -48,9 +48,9 @@ Partial Class frmTemplateConvertor
         Me.GroupBox1.Controls.Add(Me.lblNewTemplatePath)
         Me.GroupBox1.Controls.Add(Me.cmdBrowseSource)
         Me.GroupBox1.Controls.Add(Me.Label1)
-        Me.GroupBox1.Controls.Add(Me.txtSourceTemplate)
         Me.GroupBox1.Controls.Add(Me.optFile)
         Me.GroupBox1.Controls.Add(Me.optDirectory)
+        Me.GroupBox1.Controls.Add(Me.txtSourceTemplate)
         Me.GroupBox1.Location = New System.Drawing.Point(5, 12)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(434, 114)

@@ -46,9 +46,9 @@ Public Class frmTemplateConvertor
             ' overwriting same-named files.
             If Not My.Computer.FileSystem.FileExists(CurrentTemplatePath & "\1.xml") Or Not My.Computer.FileSystem.FileExists(CurrentTemplatePath & "\2.xml") Then
                 strOldFileName = GetSubDir(CurrentTemplatePath)
-                Dim diSource As New IO.DirectoryInfo(strOldFileName)
 
                 If IO.Directory.Exists(strOldFileName) Then
+                    Dim diSource As New IO.DirectoryInfo(strOldFileName)
                     Dim fiSource As IO.FileInfo() = diSource.GetFiles("*.*", SearchOption.TopDirectoryOnly)
                     For Each fiSoruce1 As IO.FileInfo In fiSource
                         File.Copy(fiSoruce1.FullName.ToString, CurrentTemplatePath & "\" & fiSoruce1.Name, True)
@@ -109,6 +109,7 @@ Public Class frmTemplateConvertor
                 picProgressLoading.Visible = True
                 ' In file mode the label shows the success or failure text set by funSaveFlyer.
                 If optFile.Checked = True Then
+                    strDFileName = Directory.CreateDirectory(Application.StartupPath & "\Easy Flyer Creator\NewFlyer").FullName & "\" & TemplateFilesName
                     If FunLoadOldTemplate(txtSourceTemplate.Text) Then
                         If Not funSaveFlyer() Then
                             Me.Cursor = Cursors.Default
@@ -126,6 +127,7 @@ Public Class frmTemplateConvertor
                     ' not stop it.
                     For Each strFileName In strFileList
                         TemplateFilesName = Path.GetFileName(strFileName)
+                        strDFileName = Directory.CreateDirectory(Application.StartupPath & "\Easy Flyer Creator\NewFlyer").FullName & "\" & TemplateFilesName
                         If FunLoadOldTemplate(strFileName) Then
                             If funSaveFlyer() Then
                             Else
@@ -197,7 +199,7 @@ Public Class frmTemplateConvertor
             Dim BGImageStr As String
             If BGImageRow.Length > 0 Then
                 BGImageStr = BGImageRow(0)("objImagePath").ToString
-                Dim objImage As Image = Image.FromFile(Application.StartupPath & "\Easy Flyer Creator\CurrentFlyer\" & BGImageStr)
+                Dim objImage As Image = Image.FromFile((Application.StartupPath & "\Easy Flyer Creator\CurrentFlyer\" & BGImageStr).Replace("\", "/"))
                 ChangeNewDatasetObj.Tables("Flyer").Rows(0).Item("BackgroundImageName") = BGImageStr
                 Dim cnvt As ComponentModel.TypeConverter = ComponentModel.TypeDescriptor.GetConverter(GetType(Bitmap))
                 ' The Bitmap TypeConverter turns the image into bytes, which are stored as Base64
@@ -275,7 +277,7 @@ Public Class frmTemplateConvertor
                     Try
 
                         If Not TempM("objImagePath").ToString = "" Then
-                            Dim objImage As Image = Image.FromFile(Application.StartupPath & "\Easy Flyer Creator\CurrentFlyer\" & TempM("objImagePath").ToString)
+                            Dim objImage As Image = Image.FromFile((Application.StartupPath & "\Easy Flyer Creator\CurrentFlyer\" & TempM("objImagePath").ToString).Replace("\", "/"))
                             ChangeNewDatasetObj.Tables("Image").Rows(imgCount).Item("ImageData") = Convert.ToBase64String(cnvt.ConvertTo(objImage, GetType(Byte())))
                             objImage.Dispose()
                             GC.Collect()
@@ -283,7 +285,7 @@ Public Class frmTemplateConvertor
                         ' If the mask fails here, the picture's image name is what gets reported,
                         ' not the mask's name.
                         If Not TempM("objMaskPath").ToString = "" Then
-                            Dim objMask As Image = Image.FromFile(Application.StartupPath & "\Easy Flyer Creator\CurrentFlyer\" & TempM("objMaskPath").ToString)
+                            Dim objMask As Image = Image.FromFile((Application.StartupPath & "\Easy Flyer Creator\CurrentFlyer\" & TempM("objMaskPath").ToString).Replace("\", "/"))
                             ChangeNewDatasetObj.Tables("Image").Rows(imgCount).Item("MaskData") = Convert.ToBase64String(cnvt.ConvertTo(objMask, GetType(Byte())))
                             objMask.Dispose()
                             GC.Collect()
@@ -301,7 +303,7 @@ Public Class frmTemplateConvertor
                     ' report.
                     Try
                         If Not TempM("objMaskPath").ToString = "" Then
-                            Dim objMask1 As Image = Image.FromFile(Application.StartupPath & "\Easy Flyer Creator\CurrentFlyer\" & TempM("objMaskPath").ToString)
+                            Dim objMask1 As Image = Image.FromFile((Application.StartupPath & "\Easy Flyer Creator\CurrentFlyer\" & TempM("objMaskPath").ToString).Replace("\", "/"))
                             ChangeNewDatasetObj.Tables("Image").Rows(imgCount).Item("MaskData") = Convert.ToBase64String(cnvt.ConvertTo(objMask1, GetType(Byte())))
                             objMask1.Dispose()
                             GC.Collect()
