@@ -45,8 +45,8 @@ Public Class Player
             PlayerControl.settings.balance = BalanceBar.Value
             PlayerControl.settings.enableErrorDialogs = False
             PlayerControl.enableContextMenu = False
-            ' storagePath ends in a backslash, so file names are appended to it directly.
-            storagePath = Application.StartupPath & "\tmp\"
+            ' storagePath ends in a slash, so file names are appended to it directly.
+            storagePath = Application.StartupPath & "/tmp/"
             If IO.Directory.Exists(storagePath) = False Then
                 IO.Directory.CreateDirectory(storagePath)
             End If
@@ -335,7 +335,7 @@ Public Class Player
                 'create new bitmap with valid pixel format
                 tImg1.SetResolution(intDPI, intDPI)
                 ' From here on fileName holds the output PNG path, no longer the clip path.
-                fileName = Application.StartupPath & "\player.png"
+                fileName = Application.StartupPath & "/player.png"
                 tImg1.Save(fileName, System.Drawing.Imaging.ImageFormat.Png)
                 Dim strTxt As String = intDPI & "|" & "True" & "|" & CurrentLanguage
                 ' The caller reads standard output. This line is the only result it gets:

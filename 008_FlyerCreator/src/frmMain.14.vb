@@ -556,7 +556,7 @@ Partial Public Class frmMain
             GC.Collect()
             Application.DoEvents()
             If My.Computer.FileSystem.FileExists(SaveFileLocation) Then
-                My.Computer.FileSystem.DeleteFile(SaveFileLocation, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                My.Computer.FileSystem.DeleteFile(SaveFileLocation)
             End If
 
         Catch ex As Exception

@@ -471,7 +471,7 @@ Partial Public Class frmMain
                     If File.Exists(pPath) Then
                         Application.DoEvents()
                         GC.Collect()
-                        My.Computer.FileSystem.DeleteFile(pPath, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                        My.Computer.FileSystem.DeleteFile(pPath)
                     End If
                 End If
                 ' The shade and border are found by name suffix and removed along with their item.

@@ -520,7 +520,7 @@ Partial Public Class frmMain
             ' Adds the "bg" prefix used when SetBackground saves the file, so both names match.
             If Not strBgName.StartsWith("bg") Then strBgName = "bg" & strBgName
             If My.Computer.FileSystem.FileExists(FlyerWorkingPath & "\CurrentFlyer\" & strBgName) = True Then
-                My.Computer.FileSystem.DeleteFile(FlyerWorkingPath & "\CurrentFlyer\" & strBgName, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                My.Computer.FileSystem.DeleteFile(FlyerWorkingPath & "\CurrentFlyer\" & strBgName)
             End If
 
             PicPrintShotcut.ImageLocation = Nothing

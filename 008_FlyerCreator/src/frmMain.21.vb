@@ -49,7 +49,7 @@ Partial Public Class frmMain
                 ' is copied, so the working folder keeps at most one mask per picture.
                 If (CurPicturebox.Tag(7) IsNot Nothing) Then
                     If My.Computer.FileSystem.FileExists(CurPicturebox.Tag(7)) Then
-                        My.Computer.FileSystem.DeleteFile(CurPicturebox.Tag(7), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+                        My.Computer.FileSystem.DeleteFile(CurPicturebox.Tag(7))
                     End If
                 End If
 
@@ -175,7 +175,7 @@ Partial Public Class frmMain
         If CurPicturebox IsNot Nothing Then
             If (CurPicturebox.Tag(7) IsNot Nothing) Then
                 If My.Computer.FileSystem.FileExists(CurPicturebox.Tag(7)) Then
-                    My.Computer.FileSystem.DeleteFile(CurPicturebox.Tag(7), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+                    My.Computer.FileSystem.DeleteFile(CurPicturebox.Tag(7))
                     ' Tag(7) is cleared only when the file existed, so a stale path stays if the
                     ' file is already gone.
                     CurPicturebox.Tag(7) = ""

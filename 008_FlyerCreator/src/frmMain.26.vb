@@ -301,7 +301,12 @@ Partial Public Class frmMain
                 lCurrentInst = Marshal.GetHINSTANCE(System.Reflection.Assembly.GetExecutingAssembly().GetModules()(0))
                 ' Icon index 0 is the executable's first icon. A zero handle means it has none,
                 ' and the item is left without an image.
-                plgIcon = ExtractIcon(lCurrentInst, Application.StartupPath & "\Plugins\" & xmlNext.InnerText, 0)
+                Try
+                    plgIcon = ExtractIcon(lCurrentInst, Application.StartupPath & "\Plugins\" & xmlNext.InnerText, 0)
+                Catch ex As Exception
+                    ' Without shell32 (not on Windows) there is no icon, as for an exe that has none.
+                    plgIcon = IntPtr.Zero
+                End Try
                 If Not plgIcon.Equals(IntPtr.Zero) Then
                     plgToolBarItem.Image = Bitmap.FromHicon(plgIcon)
                     plgAddNewItem.Image = Bitmap.FromHicon(plgIcon)

@@ -401,7 +401,7 @@ Partial Public Class frmMain
 
                 Dim sTempFiles As String() = Directory.GetFiles(FlyerWorkingPath & "\CurrentFlyer")
                 For Each sTempFile As String In sTempFiles
-                    My.Computer.FileSystem.DeleteFile(sTempFile, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                    My.Computer.FileSystem.DeleteFile(sTempFile)
                 Next
 
             End If

@@ -102,7 +102,7 @@ Partial Public Class frmMain
             Dim strFilename As String
             For Each strFiles As String In Directory.GetFiles(FlyerWorkingPath & "\CurrentFlyer")
               strFilename = strFiles
-              My.Computer.FileSystem.DeleteFile(strFilename, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+              My.Computer.FileSystem.DeleteFile(strFilename)
             Next
           End If
           Directory.CreateDirectory(FlyerWorkingPath & "\CurrentFlyer")

@@ -162,7 +162,14 @@ Partial Public Class frmMain
     ''' Any mouse capture held by a control has to be released before that message is sent.
     ''' Otherwise the capturing control keeps getting the mouse and the window does not move.
     ''' </summary>
-    Private Declare Sub ReleaseCapture Lib "User32" ()
+    Private Declare Sub ReleaseCaptureNative Lib "User32" Alias "ReleaseCapture" ()
+    Private Sub ReleaseCapture()
+        Try
+            ReleaseCaptureNative()
+        Catch ex As EntryPointNotFoundException
+            ' Outside Windows there is no such call, and no Windows capture to release.
+        End Try
+    End Sub
     ''' <summary>
     ''' CharSet.Auto has to match the SHELLEXECUTEINFO declaration, so that its string fields are
     ''' marshalled with the same character width as the entry point chosen here. The structure is

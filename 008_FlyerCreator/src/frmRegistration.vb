@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 Public Class frmRegistration
 
     Public FillThread As Threading.Thread
-    Public conn As New OleDb.OleDbConnection
+    Public conn As OleDb.OleDbConnection
     Dim hdSerialNo As String
     Private plainText As String
     Private cipherText As String
