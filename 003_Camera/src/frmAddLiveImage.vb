@@ -204,7 +204,7 @@ Public Class frmAddLiveImage
                 ' This changes only the DPI stored in the PNG. The pixel size stays that of the
                 ' camera frame.
                 bmpNewPic.SetResolution(intDPI, intDPI)
-                bmpNewPic.Save(FileName, System.Drawing.Imaging.ImageFormat.Png)
+                bmpNewPic.Save(FileName.Replace("\", "/"), System.Drawing.Imaging.ImageFormat.Png)
                 Dim strBack As String = intDPI & "|" & False & "|" & CurrentLanguage
                 ' The host reads this line from standard output. For example: Picture|Get
                 ' Image|C:\out\camera.png|300|False|English.
