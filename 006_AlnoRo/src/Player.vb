@@ -52,7 +52,7 @@ Public Class Player
             End If
             ' The previous PNG is removed first so the caller never picks up a stale capture.
             ' File.Delete does not throw when the file is absent.
-            IO.File.Delete(Application.StartupPath & "\player.png")
+            IO.File.Delete(Application.StartupPath & "\Player.png")
             Dim strCmd() As String
             ' Quotes are stripped, so the argument is read as "file|dpi|language" whether or not
             ' the caller quoted it.
@@ -335,7 +335,7 @@ Public Class Player
                 'create new bitmap with valid pixel format
                 tImg1.SetResolution(intDPI, intDPI)
                 ' From here on fileName holds the output PNG path, no longer the clip path.
-                fileName = Application.StartupPath & "/player.png"
+                fileName = Application.StartupPath & "/Player.png"
                 tImg1.Save(fileName, System.Drawing.Imaging.ImageFormat.Png)
                 Dim strTxt As String = intDPI & "|" & "True" & "|" & CurrentLanguage
                 ' The caller reads standard output. This line is the only result it gets:

@@ -13,6 +13,23 @@ Public Class PictureBoxEx
         Return TouchHandler.Register(Me, AddressOf OnTouchInput)
     End Function
 
+    ''' <summary>
+    ''' The selection border. Under Mono a border change gives the item a new window on top of the
+    ''' other items; the page's layer order is then put back on screen.
+    ''' </summary>
+    Public Shadows Property BorderStyle As BorderStyle
+        Get
+            Return MyBase.BorderStyle
+        End Get
+        Set(ByVal value As BorderStyle)
+            MyBase.BorderStyle = value
+            If Parent Is Nothing Then Exit Property
+            Dim index As Integer = Parent.Controls.GetChildIndex(Me)
+            BringToFront()
+            Parent.Controls.SetChildIndex(Me, index)
+        End Set
+    End Property
+
     Public Sub Unregister()
         TouchHandler.Unregister(Me)
     End Sub

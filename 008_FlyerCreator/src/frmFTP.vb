@@ -15,9 +15,10 @@ Public Class frmFTP
             'Put ftp:// in if not there already
             If Not txtFTPServer.Text.StartsWith("ftp://") Then txtFTPServer.Text = "ftp://" & txtFTPServer.Text
             If txtFileName.Text.ToLower.EndsWith(".jpg") And txtFileName.Text.Length > 4 Then
+                ' Mono cannot build the progress dialog (showUI), so the upload runs without it.
                 My.Computer.Network.UploadFile(Environment.GetEnvironmentVariable("SystemDrive") & "\" & Environment.GetEnvironmentVariable("HOMEPATH") & _
-                                                "\Easy Flyer Creator\Print\Flyer.jpg", txtFTPServer.Text & "/" & txtFileName.Text, txtUserName.Text, _
-                                                txtPassword.Text, True, 30)
+                                                "\Easy Flyer Creator\Print\Flyer.Jpg", txtFTPServer.Text & "/" & txtFileName.Text, txtUserName.Text, _
+                                                txtPassword.Text, False, 30)
             Else
                 MessageBox.Show(LanguageKeyWords.msgEnterValidJPGFile, "Enter JPG File Name", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Cursor.Current = Cursors.Default
@@ -75,8 +76,7 @@ Public Class frmFTP
         des.IV = New Byte(7) {}
 
         ' use MD5 hash to get a 16-byte key from the provided password
-        Dim pdb As New PasswordDeriveBytes(key, New Byte() {})
-        des.Key = pdb.CryptDeriveKey("RC2", "MD5", 128, New Byte(7) {})
+        des.Key = MD5.Create().ComputeHash(Encoding.UTF8.GetBytes(key))
 
         Dim ms As New MemoryStream()
         Dim encStream As New CryptoStream(ms, des.CreateEncryptor, CryptoStreamMode.Write)
@@ -107,8 +107,7 @@ Public Class frmFTP
         Dim buffer() As Byte = Convert.FromBase64String(value)
 
         ' use MD5 hash to get a 16-byte key from the provided password
-        Dim pdb As New PasswordDeriveBytes(key, New Byte() {})
-        des.Key = pdb.CryptDeriveKey("RC2", "MD5", 128, New Byte(7) {})
+        des.Key = MD5.Create().ComputeHash(Encoding.UTF8.GetBytes(key))
 
         Dim ms As New MemoryStream(value.Length)
         Dim decStream As New CryptoStream(ms, des.CreateDecryptor, CryptoStreamMode.Write)

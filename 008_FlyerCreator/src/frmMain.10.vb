@@ -173,6 +173,7 @@ Partial Public Class frmMain
             Next
 
         End If
+        If ZoomLevel.StartsWith("Auto") Then PicHorizentalRuler.ZoomFactor = lPageZoomFactor / 100 : PicVerticalRuler.ZoomFactor = lPageZoomFactor / 100
 
         PicPrintShotcut.Width = c
         PicPrintShotcut.Height = j
@@ -525,7 +526,7 @@ Partial Public Class frmMain
 
                                 Dim oGraphic As Graphics = Graphics.FromImage(oBitmap)
                                 oGraphic.FillRectangle(Brushes.WhiteSmoke, oRectangle)
-                                oBitmap.Save(Application.StartupPath & "\Blank.jpg")
+                                oBitmap.Save(Application.StartupPath & "/Blank.jpg")
 
                                 newPicbox.ImageLocation = Application.StartupPath & "\Blank.jpg"
 
@@ -546,7 +547,7 @@ Partial Public Class frmMain
 
                                     Dim oGraphic2 As Graphics = Graphics.FromImage(oBitmap2)
                                     oGraphic2.FillRectangle(Brushes.WhiteSmoke, oRectangle2)
-                                    oBitmap2.Save(Application.StartupPath & "\Blank.jpg")
+                                    oBitmap2.Save(Application.StartupPath & "/Blank.jpg")
 
                                     ObjImagePath = Application.StartupPath & "\Blank.jpg"
 

@@ -167,7 +167,7 @@ Partial Public Class frmMain
                     NewDataTable.Tables("Image").Rows(ICount)("ImageSourcePath") = Data(6)
 
                     Dim TempImage As Bitmap
-                    TempImage = New Bitmap(CurPicturebox.ImageLocation)
+                    TempImage = New Bitmap(CurPicturebox.ImageLocation.Replace("\", "/"))
                     NewDataTable.Tables("Image").Rows(ICount)("ImageData") = Convert.ToBase64String(TypeC.ConvertTo(TempImage, GetType(Byte())))
                     TempImage.Dispose()
 
@@ -376,7 +376,7 @@ Partial Public Class frmMain
             myEncoderParameter = New EncoderParameter(myEncoder, 100)
             myEncoderParameters.Param(0) = myEncoderParameter
             ' This page image is saved at quality 100, while each ticket copy is saved at 90.
-            TempImage.Save(strFileName, myImageCodecInfo, myEncoderParameters)
+            TempImage.Save(strFileName.Replace("\", "/"), myImageCodecInfo, myEncoderParameters)
             ' This copy is kept for SaveFlyer, which builds its thumbnail from it.
             TempStoreImage = TempImage.Clone
 
@@ -404,7 +404,7 @@ Partial Public Class frmMain
 
             ' Each copy starts from Print\Flyer.Jpg, which must already exist. A missing file ends
             ' this call with an error message.
-            TempImage = Image.FromFile(FlyerWorkingPath & "\Print\" & "Flyer.Jpg")
+            TempImage = Image.FromFile((FlyerWorkingPath & "\Print\" & "Flyer.Jpg").Replace("\", "/"))
             Dim ctrlCollection = Me.PicPrintShotcut.Controls
             Dim count As Long = ctrlCollection.Count
             Dim FromLastCounterValue As Integer = 0
@@ -475,7 +475,7 @@ Partial Public Class frmMain
 
 
             gr.Dispose()
-            TempImage.Save(strFileName, myImageCodecInfo, myEncoderParameters)
+            TempImage.Save(strFileName.Replace("\", "/"), myImageCodecInfo, myEncoderParameters)
             TempImage.Dispose()
             GC.Collect()
 

@@ -484,7 +484,7 @@ Partial Public Class frmMain
                     Dim colorFirst As Drawing.Color = tempimage.GetPixel(1, 1)
                     Dim colorNew As System.Drawing.Color = Drawing.Color.FromArgb(248, 25, 251)
                     tempimage.MakeTransparent(colorNew)
-                    tempimage.Save(Me.FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(TmpImgFileStr).Name)
+                    tempimage.Save((Me.FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(TmpImgFileStr).Name).Replace("\", "/"))
 
                 Else
                     ' File.Copy without an overwrite flag throws if that name already exists in

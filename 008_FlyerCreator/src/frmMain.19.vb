@@ -186,7 +186,7 @@ Partial Public Class frmMain
                     Dim x As Color = bmp.GetPixel(1, 1)
                     Dim m_sColorKey As Color = Color.FromArgb(248, 25, 251)
                     bmp.MakeTransparent(m_sColorKey)
-                    bmp.Save(FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(strFName).Name)
+                    bmp.Save((FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(strFName).Name).Replace("\", "/"))
                 Else
                     ' File.Copy throws if the target name already exists in CurrentFlyer, and the
                     ' catch below then reports the error.
@@ -362,7 +362,7 @@ Partial Public Class frmMain
 
                 Application.DoEvents()
                 GC.Collect()
-                NewImage.Save(FlyerWorkingPath & "\CurrentFlyer\bg" & strBgName)
+                NewImage.Save((FlyerWorkingPath & "\CurrentFlyer\bg" & strBgName).Replace("\", "/"))
                 NewImage = Nothing
                 Try
                     ' The picture's own working file is removed once its pixels live in the

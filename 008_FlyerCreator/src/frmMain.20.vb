@@ -226,8 +226,8 @@ Partial Public Class frmMain
         If e.KeyValue = 13 Then
             Try
                 If cboControls.Text.Trim.Length > 0 Then
-                    cboControls.Items.RemoveAt(SelectedControlIndex)
                     cboControls.Items.Insert(SelectedControlIndex, cboControls.Text)
+                    cboControls.Items.RemoveAt(SelectedControlIndex + 1)
                     Dim strPGraphy(15) As String
                     strPGraphy = CType(CurPicturebox.Tag, String())
                     ' The Tag is a string array. Slot 12 holds the display name and slot 15 the

@@ -410,7 +410,7 @@ Partial Public Class frmMain
                 bPageLoading = True
                 CmbUpdatePageSize.Text = GetPageNameFromSize(TemplateWidth, TemplateHeight)
                 CmbUpdatePageDpi.Text = s(2)
-                btnUpdateFlyerBGColor.BackColor = Color.FromName(s(3))
+                btnUpdateFlyerBGColor.BackColor = If(Color.FromName(s(3)).IsKnownColor, Color.FromName(s(3)), Color.FromArgb(System.Convert.ToInt32(s(3), 16)))
                 txtUpdatePageWidth.Text = CStr(TemplateWidth)
                 txtUpdatePageHeight.Text = CStr(TemplateHeight)
                 ' Equal sides fall to portrait here. The Validated handlers leave the buttons

@@ -202,7 +202,7 @@ Partial Public Class frmMain
 
                 'Add a recipients
                 .Recipients.Add("someone@somewhere.com")
-                With .Attachments.Add(FlyerWorkingPath & "\Print\Flyer.jpg", , , )
+                With .Attachments.Add(FlyerWorkingPath & "\Print\Flyer.Jpg", , , )
                 End With
 
                 'Open the new mailitem for user verification

@@ -103,7 +103,7 @@ Partial Public Class frmMain
                         If TotalTicketsToPrint = RuningTicketToPrint Then
                             Exit Do
                         End If
-                        PrintTicketNumberImage = Image.FromFile(FlyerWorkingPath & "\PrintTickets\Ticket" & RuningTicketToPrint & ".Jpg")
+                        PrintTicketNumberImage = Image.FromFile((FlyerWorkingPath & "\PrintTickets\Ticket" & RuningTicketToPrint & ".Jpg").Replace("\", "/"))
                         ' Image.FromFile keeps the file open until the image is disposed, so it is
                         ' released right after drawing.
                         e.Graphics.DrawImage(PrintTicketNumberImage, TicketLeft, TicketTop, TicketWidth, TicketHeight)
@@ -177,7 +177,7 @@ Partial Public Class frmMain
                             If TotalTicketsToPrint = RuningTicketToPrint Then
                                 Exit Do
                             End If
-                            DataMergeImage = Image.FromFile(FlyerWorkingPath & "\PrintTickets\Ticket" & RuningTicketToPrint & ".Jpg")
+                            DataMergeImage = Image.FromFile((FlyerWorkingPath & "\PrintTickets\Ticket" & RuningTicketToPrint & ".Jpg").Replace("\", "/"))
                             e.Graphics.DrawImage(DataMergeImage, TicketLeft, TicketTop, TicketWidth, TicketHeight)
                             DataMergeImage.Dispose()
                             RuningTicketToPrint += 1
@@ -255,7 +255,7 @@ Partial Public Class frmMain
                     SaveFileDialog1.AddExtension = True
                     strImageExtension = My.Computer.FileSystem.GetFileInfo(SaveFileDialog1.FileName).Extension
                     If strImageExtension = ".fly" Then
-                        If SaveFlyer(SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.IndexOf(".")), "My Flyer Project", TemplateWidth, TemplateHeight, "Flyer") Then
+                        If SaveFlyer(SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOf(".")), "My Flyer Project", TemplateWidth, TemplateHeight, "Flyer") Then
                             ChangeOccurred = False
                             strSelectedFlyerName = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
                             lblCurrentFlyerName.Text = "[ " & strSelectedFlyerName & " ]"
@@ -272,7 +272,7 @@ Partial Public Class frmMain
                             Dim rect As iTextSharp.text.Rectangle
                             Dim writer As iTextSharp.text.pdf.PdfWriter
                             strPDFFile = SaveFileDialog1.FileName
-                            pdfImage = DoGetImageFile(FlyerWorkingPath & "\Print\Flyer.jpg")
+                            pdfImage = DoGetImageFile(FlyerWorkingPath & "\Print\Flyer.Jpg")
                             ' The template size is in inches and PDF units are points (1/72 inch).
                             ' For example, 8.5 x 11 gives a 612 x 792 page. Zero margins let the
                             ' image fill it.
@@ -366,7 +366,7 @@ Partial Public Class frmMain
 
                         ' The web image is scaled from the generated Flyer.jpg, not from
                         ' TempStoreImage.
-                        Dim UserCreateImage As Bitmap = CType(Image.FromFile(FlyerWorkingPath & "\Print\Flyer.jpg"), Bitmap)
+                        Dim UserCreateImage As Bitmap = CType(Image.FromFile((FlyerWorkingPath & "\Print\Flyer.Jpg").Replace("\", "/")), Bitmap)
                         G.DrawImage(UserCreateImage, New Rectangle(0, 0, ImageToWeb.Width, ImageToWeb.Height), 0, 0, UserCreateImage.Width, UserCreateImage.Height, GraphicsUnit.Pixel)
                         UserCreateImage.Dispose()
                         Dim ImageString As String = Convert.ToBase64String(CType(TC.ConvertTo(ImageToWeb, GetType(Byte())), Byte()))

@@ -32,6 +32,8 @@ Partial Public Class frmMain
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintButtonClicked = True
             Try
+                ' The preview (and an export from it) leaves its own controller on the document.
+                docToPrint.PrintController = New Printing.StandardPrintController
                 docToPrint.Print()
             Catch ex As Exception
                 ' Error number 5 or an RPC-unavailable message is reported as the printer being

@@ -103,7 +103,7 @@ Partial Public Class frmMain
                 ' outside the folder.
                 Dim strImg1 As String = CurrentFlyerFilePath(NewDS.Tables("Flyer").Rows(0).Item("BackgroundImageName"))
                 Dim tmpImg1 As Bitmap = New Bitmap(New IO.MemoryStream(Convert.FromBase64String(NewDS.Tables("Flyer").Rows(0).Item("BackgroundImageData"))))
-                tmpImg1.Save(strImg1)
+                tmpImg1.Save(strImg1.Replace("\", "/"))
                 ' CurPicturebox is cleared before the page image is replaced.
                 CurPicturebox = Nothing
                 PicPrintShotcut.Image = Nothing
@@ -445,7 +445,7 @@ Partial Public Class frmMain
                             If Not FlyerView("MaskData") Is DBNull.Value Then
                                 arrImgValue(7) = CurrentFlyerFilePath(FlyerView("MaskPath"))
                                 Dim tmpImg1 As Bitmap = New Bitmap(New IO.MemoryStream(Convert.FromBase64String(FlyerView("MaskData"))))
-                                tmpImg1.Save(arrImgValue(7))
+                                tmpImg1.Save(arrImgValue(7).Replace("\", "/"))
                             End If
 
                         End If
@@ -471,7 +471,7 @@ Partial Public Class frmMain
                     ' control is given this path.
                     strPath = CurrentFlyerFilePath(FlyerView("ImageName"))
                     tmpBitmap = New Bitmap(New IO.MemoryStream(Convert.FromBase64String(FlyerView("ImageData"))))
-                    tmpBitmap.Save(strPath)
+                    tmpBitmap.Save(strPath.Replace("\", "/"))
 
                     tmpBitmap = Nothing
                     CreateTextControl_New(FlyerView("ControlName"), FlyerView("XLoc"), FlyerView("YLoc"), FlyerView("Width"), FlyerView("Height"), Color.Transparent.Name, strPath, intImageAngle, "1", False, True, arrImgValue)

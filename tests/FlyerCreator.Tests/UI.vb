@@ -84,6 +84,8 @@ Public Class Dialogs
     Private WithEvents watch As New Timer With {.Interval = 100, .Enabled = True}
 
     Private Sub watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watch.Tick
+        ' Mono shows a file dialog again in the same form: a hidden form is answered anew.
+        handled.RemoveWhere(Function(f) Not f.Visible)
         For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal And Not handled.Contains(f)).ToList()
             handled.Add(dialog)
             Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
@@ -91,7 +93,11 @@ Public Class Dialogs
             ' Answered from the dialog's own message loop, so that a dialog the answer opens in
             ' turn is seen too (Mono fires no timer again while its handler runs).
             dialog.BeginInvoke(Sub()
-                                   If Answer IsNot Nothing Then Answer(dialog)
+                                   Try
+                                       If Answer IsNot Nothing Then Answer(dialog)
+                                   Catch ex As Exception
+                                       Seen.Add("Answer failed: " & ex.Message)
+                                   End Try
                                    If Not dialog.IsDisposed AndAlso dialog.Visible Then dialog.Close()
                                End Sub)
         Next

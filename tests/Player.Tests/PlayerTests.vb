@@ -78,9 +78,9 @@ Public Class PlayerTests
             ' While playing, the Play button carries the Pause caption from Player_Lang.xml.
             Xdo("search --sync --name ^Pause$ mousemove --window %1 5 5 click 1")
             Xdo("search --sync --name ^Capture$ mousemove --window %1 5 5 click 1")
-            Assert.Equal("Picture|Get Image|" & folder & "/player.png|200|True|English", Ended(p))
+            Assert.Equal("Picture|Get Image|" & folder & "/Player.png|200|True|English", Ended(p))
         End Using
-        Using png As New Bitmap(Path.Combine(folder, "player.png"))
+        Using png As New Bitmap(Path.Combine(folder, "Player.png"))
             Assert.Equal(New Size(640, 480), png.Size)
             Assert.NotEqual(png.GetPixel(20, 20), png.GetPixel(280, 20))
         End Using

@@ -1,0 +1,272 @@
+Imports System.Drawing.Imaging
+Imports System.Drawing.Printing
+
+''' <summary>
+''' Step 3 (Preview) and the output jobs. A user of this build is unregistered, so Print, Save, Email
+''' and Upload are disabled: each test runs what the enabled button runs, on a flyer the program built.
+''' </summary>
+<Collection("Program")>
+Public Class OutputTests
+
+    Private ReadOnly program As ProgramFolder
+    ''' <summary>Where the virtual printer (cups-pdf) writes what it prints.</summary>
+    Private Shared ReadOnly PrintedFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    Public Sub New(ByVal program As ProgramFolder)
+        Me.program = program
+    End Sub
+
+    ''' <summary>
+    ''' Opens the landscape template (11 x 8.5 in) into Design, as Next does on step 1.
+    ''' </summary>
+    Private Shared Function Design() As frmMain
+        ' The pointer is kept off the page: Mono sends a removed item the moves queued for it.
+        Cursor.Position = Point.Empty
+        Dim main As frmMain = UI.Start()
+        main.lstTemplateCategory.SelectedItem = "Landscape"
+        UI.Raise(main, "btnNext_Click")
+        Assert.Equal("grpData", main.currentGroup)
+        Return main
+    End Function
+
+    Private Shared Sub BackToStart()
+        Dim main As frmMain = UI.Start()
+        For Each stepBack In {"grpPreview", "grpData"}
+            If main.currentGroup = stepBack Then UI.Raise(main, "btnBack_Click")
+        Next
+        main.lstTemplateCategory.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Runs the Save button's handler with this file chosen in its dialog.
+    ''' </summary>
+    Private Shared Sub SaveAs(ByVal main As frmMain, ByVal dialogs As Dialogs, ByVal file As String)
+        ' Mono's file dialog takes the name typed in its name box when Save is pressed.
+        dialogs.Answer = Sub(d)
+                             If d.GetType().Name = "MessageBoxForm" Then Exit Sub
+                             Descendants(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                             d.AcceptButton.PerformClick()
+                         End Sub
+        UI.Raise(main, "btnSave_Click")
+        dialogs.Answer = Nothing
+    End Sub
+
+    Private Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
+    End Function
+
+    Private Shared Function PdfPages(ByVal file As String) As Integer
+        Dim reader As New iTextSharp.text.pdf.PdfReader(file)
+        PdfPages = reader.NumberOfPages
+        reader.Close()
+    End Function
+
+    ''' <summary>
+    ''' Runs the print on the UI thread and returns the page count of the PDF the printer writes.
+    ''' </summary>
+    Private Shared Function PrintedPages(ByVal print As Action) As Integer
+        Dim before As String() = If(Directory.Exists(PrintedFolder), Directory.GetFiles(PrintedFolder), {})
+        UI.Run(print)
+        For attempt = 1 To 600
+            Dim printed As String = If(Directory.Exists(PrintedFolder), Directory.GetFiles(PrintedFolder).Except(before).FirstOrDefault(), Nothing)
+            If printed IsNot Nothing Then
+                Try
+                    PrintedPages = PdfPages(printed)
+                    File.Delete(printed)
+                    Exit Function
+                Catch ex As Exception When attempt < 600
+                End Try
+            End If
+            Threading.Thread.Sleep(100)
+        Next
+        Throw New TimeoutException("The printer wrote nothing.")
+    End Function
+
+    ''' <summary>
+    ''' Print's handler with its print dialog confirmed.
+    ''' </summary>
+    Private Shared Sub Print(ByVal main As frmMain)
+        Using dialogs As New Dialogs With {.Answer = Sub(d) d.DialogResult = DialogResult.OK}
+            UI.Raise(main, "btnPrint_Click")
+            Assert.True(dialogs.Seen.Count = 1, String.Join(vbLf, dialogs.Seen))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PreviewShowsTheFlyerOnTheDefaultPrintersPaperAndPrintsIt()
+        Dim main As frmMain = Nothing
+        Try
+            Dim pages As Integer = PrintedPages(Sub()
+                                                    Using dialogs As New Dialogs
+                                                        main = Design()
+                                                        ' The preview keeps the page's size where the printer names it alike.
+                                                        main.CmbUpdatePageSize.SelectedItem = "A4"
+                                                        UI.Raise(main, "btnNext_Click")
+                                                        UI.Settle()
+                                                        Assert.True(main.grpPreview.Visible)
+                                                        Assert.Equal(New PrinterSettings().PrinterName, main.ToolStripCmbPrinters.Text)
+                                                        Assert.Equal("A4", main.ToolStripCmbPageSizes.Text)
+                                                        Assert.True(main.TSbtnLandscape.Checked)
+                                                        Assert.Equal(0, main.ToolStripcmbDocumentStyleOnPage.SelectedIndex)
+                                                        ' A preview that fails to render says so in a message box.
+                                                        Assert.True(dialogs.Seen.Count = 0, String.Join(vbLf, dialogs.Seen))
+                                                    End Using
+                                                    Print(main)
+                                                End Sub)
+            Assert.Equal(1, pages)
+        Finally
+            UI.Run(AddressOf BackToStart)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TicketsPrintOnePerPageOrSeveralOnAPage()
+        Dim main As frmMain = Nothing
+        Try
+            Dim several As Integer = PrintedPages(Sub()
+                                                      Using dialogs As New Dialogs
+                                                          main = Design()
+                                                          main.CmbUpdatePageSize.SelectedItem = "A7"
+                                                          dialogs.Answer = Sub(d)
+                                                                               Dim ticket As dlgTicketNumber = TryCast(d, dlgTicketNumber)
+                                                                               If ticket Is Nothing Then Exit Sub
+                                                                               ticket.txtPrefix.Text = "No. "
+                                                                               ticket.txtNumberPattern.Text = "000"
+                                                                               ticket.txtStartNumber.Text = "1"
+                                                                               ticket.txtIncrement.Text = "1"
+                                                                               ticket.NumberOfCopiesNumericUpDown.Value = 6
+                                                                               UI.Raise(ticket, "OK_Button_Click")
+                                                                           End Sub
+                                                          UI.Raise(main, "btnAddTicketNumber_Click")
+                                                          UI.Raise(main, "btnNext_Click")
+                                                          ' The printer has no A7: the user picks its paper in the preview.
+                                                          main.ToolStripCmbPageSizes.SelectedItem = "A4"
+                                                          Assert.True(dialogs.Seen.Count = 1, String.Join(vbLf, dialogs.Seen))
+                                                      End Using
+                                                      Assert.Equal(6, Directory.GetFiles(Path.Combine(program.WorkingPath, "PrintTickets")).Length)
+                                                      Assert.Equal(1, main.ToolStripcmbDocumentStyleOnPage.SelectedIndex)
+                                                      Print(main)
+                                                  End Sub)
+            Assert.Equal(1, several)
+            Dim onePerPage As Integer = PrintedPages(Sub()
+                                                     main.ToolStripcmbDocumentStyleOnPage.SelectedIndex = 0
+                                                     Print(main)
+                                                 End Sub)
+            Assert.Equal(6, onePerPage)
+        Finally
+            UI.Run(AddressOf BackToStart)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavedFlyerReopensAsTheSamePage()
+        ' A dot in a folder name must not cut the file name.
+        Dim file As String = Path.Combine(Directory.CreateDirectory(Path.Combine(program.Home, "ann.lee")).FullName, "My Flyer.fly")
+        Try
+            UI.Run(Sub()
+                       Using dialogs As New Dialogs
+                           Dim main As frmMain = Design()
+                           Dim page As Func(Of String()) = Function() main.PicPrintShotcut.Controls.Cast(Of Control).Select(Function(c) c.Name & c.Bounds.ToString()).ToArray()
+                           Dim saved As String() = page()
+                           SaveAs(main, dialogs, file)
+                           Assert.True(IO.File.Exists(file), String.Join(vbLf, dialogs.Seen))
+                           BackToStart()
+                           main.GetType().GetField("strCommand", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(main, file)
+                           UI.Raise(main, "btnNext_Click")
+                           Assert.Equal("[ My Flyer ]", main.lblCurrentFlyerName.Text)
+                           Assert.Equal(saved, page())
+                           Assert.True(dialogs.Seen.Count = 1, String.Join(vbLf, dialogs.Seen))
+                       End Using
+                   End Sub)
+        Finally
+            UI.Run(AddressOf BackToStart)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportsEachFormatFromDesign()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(program.Home, "exports")).FullName
+        Try
+            UI.Run(Sub()
+                       Using dialogs As New Dialogs
+                           Dim main As frmMain = Design()
+                           For Each extension In {".jpg", ".gif", ".png", ".bmp", ".tiff"}
+                               SaveAs(main, dialogs, Path.Combine(folder, "Flyer" & extension))
+                               Assert.True(File.Exists(Path.Combine(folder, "Flyer" & extension)), String.Join(vbLf, dialogs.Seen))
+                               Using exported As Image = Image.FromFile(Path.Combine(folder, "Flyer" & extension))
+                                   Assert.Equal(New Size(3300, 2550), exported.Size)
+                               End Using
+                           Next
+                           SaveAs(main, dialogs, Path.Combine(folder, "Flyer.htm"))
+                           Dim page As String = File.ReadAllText(Path.Combine(folder, "Flyer.htm"))
+                           Dim data As String = page.Split({"base64,"}, StringSplitOptions.None)(1).Split(" "c)(0)
+                           Using inline As Image = Image.FromStream(New MemoryStream(Convert.FromBase64String(data)))
+                               Assert.Equal(New Size(800, 618), inline.Size)
+                           End Using
+                           SaveAs(main, dialogs, Path.Combine(folder, "Flyer.pdf"))
+                           Assert.True(File.Exists(Path.Combine(folder, "Flyer.pdf")), String.Join(vbLf, dialogs.Seen))
+                           Assert.Equal(1, PdfPages(Path.Combine(folder, "Flyer.pdf")))
+                           Assert.True(Not dialogs.Seen.Any(Function(s) s.StartsWith("MessageBoxForm")), String.Join(vbLf, dialogs.Seen))
+                       End Using
+                   End Sub)
+        Finally
+            UI.Run(AddressOf BackToStart)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmailComposesTheMessageWithTheFlyerAttached()
+        Try
+            UI.Run(Sub()
+                       Using dialogs As New Dialogs
+                           UI.Raise(Design(), "btnEmail_Click")
+                           Assert.True(dialogs.Seen.Count = 0, String.Join(vbLf, dialogs.Seen))
+                       End Using
+                   End Sub)
+        Finally
+            UI.Run(AddressOf BackToStart)
+        End Try
+        Dim message As String = File.ReadAllText(Path.Combine(program.Home, "Outlook", "Message.txt"))
+        Assert.Contains("To: someone@somewhere.com", message)
+        Assert.Contains("Subject: Flyer", message)
+        Assert.Contains("<img src='cid:Flyer.jpg' width='800' height='618'>", message)
+        Dim attached As String = message.Split({"Attachments: "}, StringSplitOptions.None)(1).Split(CChar(vbCr), CChar(vbLf))(0)
+        Using flyer As Image = Image.FromStream(File.OpenRead(attached))
+            Assert.Equal(New Size(3300, 2550), flyer.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UploadPutsTheFlyerOnTheFtpServer()
+        Dim served As String = Directory.CreateDirectory(Path.Combine(program.Home, "ftp")).FullName
+        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        free.Start()
+        Dim port As Integer = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+        free.Stop()
+        Dim server As Process = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p " & port & " -w -d """ & served & """ -u ann -P secret") With {.UseShellExecute = False, .RedirectStandardError = True})
+        Try
+            server.StandardError.ReadLine()
+            UI.Run(Sub()
+                       Using dialogs As New Dialogs
+                           UI.Raise(Design(), "btnUpload_Click")
+                           Dim ftp As frmFTP = FlyerCreator.My.MyProject.Forms.frmFTP
+                           Assert.Equal("Party Banner.jpg", ftp.txtFileName.Text)
+                           ftp.txtFTPServer.Text = "127.0.0.1:" & port
+                           ftp.txtUserName.Text = "ann"
+                           ftp.txtPassword.Text = "secret"
+                           ftp.chkSavePassword.Checked = True
+                           UI.Raise(ftp, "btnUpload_Click")
+                           Assert.Equal({"MessageBoxForm: " & LanguageKeyWords.msgUploadedSuccessfully}, dialogs.Seen)
+                           Assert.Equal("ftp://127.0.0.1:" & port, FlyerCreator.My.Settings.FTPServer)
+                           Assert.Equal("secret", ftp.TripleDESDecode(FlyerCreator.My.Settings.Password, "efcFTPpassword"))
+                       End Using
+                   End Sub)
+            Assert.Equal(File.ReadAllBytes(Path.Combine(program.WorkingPath, "Print", "Flyer.Jpg")), File.ReadAllBytes(Path.Combine(served, "Party Banner.jpg")))
+        Finally
+            server.Kill()
+            FlyerCreator.My.Settings.Reset()
+            UI.Run(AddressOf BackToStart)
+        End Try
+    End Sub
+
+End Class
