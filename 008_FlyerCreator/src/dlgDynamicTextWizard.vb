@@ -395,25 +395,26 @@ Public Class dlgDynamicTextWizard
     End Sub
 
     Private Sub ShowRecipients(ByVal PageLoad As Boolean)
-        Dim myConnection As New OleDb.OleDbConnection
-        Dim myAdapter As New OleDb.OleDbDataAdapter
+        ' Made only where an OLE DB source needs them: Mono has no OLE DB and throws on either.
+        Dim myConnection As OleDb.OleDbConnection
+        Dim myAdapter As OleDb.OleDbDataAdapter
         Dim DataSetSelectTable As DataSet
         Dim DataTableOutlookContacts As DataTable
 
         If strDataSourceType = ".udl" Then
-            myConnection.ConnectionString = TextLine
+            myConnection = New OleDb.OleDbConnection(TextLine)
             myConnection.Open()
             myAdapter = New OleDb.OleDbDataAdapter("Select * from " & strDataTableName & "", myConnection)
         ElseIf strDataSourceType = ".mdb" Or strDataSourceType = ".mde" Or strDataSourceType = ".accdb" Or strDataSourceType = ".accde" Then
-            myConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDataSourcePath
+            myConnection = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDataSourcePath)
             myConnection.Open()
             ' "]" is doubled inside the brackets: "My]List" becomes "[My]]List]".
             myAdapter = New OleDb.OleDbDataAdapter("Select * from [" & Replace(strDataTableName, "]", "]]") & "]", myConnection)
         ElseIf strDataSourceType = ".xls" Or strDataSourceType = ".xlsx" Then
             If strDataSourceType = ".xls" Then
-                myConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDataSourcePath & ";Extended Properties=Excel 8.0;"
+                myConnection = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDataSourcePath & ";Extended Properties=Excel 8.0;")
             ElseIf strDataSourceType = ".xlsx" Then
-                myConnection.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & strDataSourcePath & ";Extended Properties=Excel 12.0;"
+                myConnection = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & strDataSourcePath & ";Extended Properties=Excel 12.0;")
             End If
             myConnection.Open()
             myAdapter = New OleDb.OleDbDataAdapter("Select * from [" & strDataTableName & "]", myConnection)

@@ -41,7 +41,7 @@ Partial Public Class frmMain
             ElseIf SupportedVideos.Contains(System.IO.Path.GetExtension(CType(e.Data.GetData(DataFormats.FileDrop), String()).GetValue(0).ToString.ToLower)) Then
                 'if it is a video, display our process screen creator.
                 Try
-                    Dim plyPath As String = Application.StartupPath + "\Player\Player.exe"
+                    Dim plyPath As String = Application.StartupPath + "/Player/Player.exe"
 
                     ' The player receives one argument: the quoted file path, then the DPI and
                     ' current language, separated by "|". For example:

@@ -136,7 +136,7 @@ Partial Public Class frmMain
                     ' Player.exe gets "path"|dpi|language as one argument string; the form stays
                     ' minimised and blocked until it exits, and then any Player.png it left behind
                     ' is added as a picture.
-                    Dim MyApp As Process = System.Diagnostics.Process.Start(Application.StartupPath & "\Player\Player.exe", """" & OpenFileDialog1.FileName & """" & "|" & lDpi & "|" & My.Settings.CurrLanguage)
+                    Dim MyApp As Process = System.Diagnostics.Process.Start(Application.StartupPath & "/Player/Player.exe", """" & OpenFileDialog1.FileName & """" & "|" & lDpi & "|" & My.Settings.CurrLanguage)
                     Me.WindowState = FormWindowState.Minimized
                     MyApp.WaitForExit()
                     MyApp.Close()

@@ -29,7 +29,7 @@ Partial Public Class frmMain
             blnOK = SupportedVideos.Contains(Path.GetExtension(CType(e.Data.GetData(DataFormats.FileDrop), Array).GetValue(0).ToString.ToLower()))
             If blnOK Then
                 Try
-                    strFilePath = Application.StartupPath & "\Player\Player.exe"
+                    strFilePath = Application.StartupPath & "/Player/Player.exe"
                     ' Player gets the quoted video path, the DPI and the language, separated by
                     ' "|". The form stays minimized and blocked until Player exits. A frame is
                     ' added only if Player.png exists afterwards.

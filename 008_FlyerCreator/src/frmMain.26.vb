@@ -346,7 +346,7 @@ Partial Public Class frmMain
             End If
             ' The plugin runs from the Plugins folder and receives the parameter string as its
             ' command line.
-            Dim processInfo As ProcessStartInfo = New System.Diagnostics.ProcessStartInfo(Application.StartupPath & "\Plugins\" & plugin.AccessibleDescription, SubTypeParameters)
+            Dim processInfo As ProcessStartInfo = New System.Diagnostics.ProcessStartInfo(Application.StartupPath & "/Plugins/" & plugin.AccessibleDescription, SubTypeParameters)
             processInfo.ErrorDialog = False
             processInfo.UseShellExecute = False
             processInfo.RedirectStandardError = True

@@ -434,12 +434,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub AddImageFromcamera_Click(sender As System.Object, e As System.EventArgs) Handles AddImageFromcamera.Click
-        Dim strCameraPath As String = Application.StartupPath & "\camera\camera.exe"
+        Dim strCameraPath As String = Application.StartupPath & "/camera/camera.exe"
         Dim proc As Process
         Dim strOldImage As String
         ' Arguments go to camera.exe as image path | dpi | language, joined by pipes. WaitForExit
         ' blocks this form until the camera program closes.
-        proc = Process.Start(strCameraPath, CurPicturebox.ImageLocation & "|" & lDpi & "|" & My.Settings.CurrLanguage)
+        proc = Process.Start(strCameraPath, CurPicturebox.ImageLocation.Replace("\", "/") & "|" & lDpi & "|" & My.Settings.CurrLanguage)
         WindowState = FormWindowState.Minimized
         proc.WaitForExit()
         proc.Close()
@@ -450,7 +450,7 @@ Partial Public Class frmMain
         If File.Exists(Path.GetDirectoryName(CurPicturebox.ImageLocation) & "\" & Path.GetFileNameWithoutExtension(CurPicturebox.ImageLocation) & ".png") Then
             strOldImage = CurPicturebox.ImageLocation
             CurPicturebox.ImageLocation = Path.GetDirectoryName(CurPicturebox.ImageLocation) & "\" & Path.GetFileNameWithoutExtension(CurPicturebox.ImageLocation) & ".png"
-            CurPicturebox.Load(CurPicturebox.ImageLocation)
+            CurPicturebox.Load(CurPicturebox.ImageLocation.Replace("\", "/"))
             Try
                 If Not String.Equals(strOldImage, CurPicturebox.ImageLocation, StringComparison.OrdinalIgnoreCase) Then
                     File.Delete(strOldImage)
@@ -460,7 +460,7 @@ Partial Public Class frmMain
         Else
             ' With no .png present, the same path is reloaded so changes written in place are
             ' picked up.
-            CurPicturebox.Load(CurPicturebox.ImageLocation)
+            CurPicturebox.Load(CurPicturebox.ImageLocation.Replace("\", "/"))
         End If
         ChangeOccurred = True
         imgRotation()
@@ -470,7 +470,7 @@ Partial Public Class frmMain
         Try
             ' The path field is left empty but its separator is kept, so dpi and language stay in
             ' the second and third positions. The result is read from camera\camera.png.
-            Dim proc As Process = Process.Start(Application.StartupPath & "\camera\camera.exe", "|" & lDpi & "|" & My.Settings.CurrLanguage)
+            Dim proc As Process = Process.Start(Application.StartupPath & "/camera/camera.exe", "|" & lDpi & "|" & My.Settings.CurrLanguage)
             WindowState = FormWindowState.Minimized
             proc.WaitForExit()
             proc.Close()

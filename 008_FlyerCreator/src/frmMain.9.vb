@@ -555,11 +555,11 @@ Partial Public Class frmMain
 
                         Dim strResults As String = ""
                         ' Define the filename and parameters for the flyer converter
-                        Dim outFile As String = strFlyerName.ToString.Substring(0, strFlyerName.ToString.LastIndexOf("\") + 1) & System.IO.Path.GetFileNameWithoutExtension(strFlyerName) & "_v3" & ".fly"
+                        Dim outFile As String = strFlyerName.ToString.Substring(0, strFlyerName.ToString.LastIndexOfAny("\/".ToCharArray) + 1) & System.IO.Path.GetFileNameWithoutExtension(strFlyerName) & "_v3" & ".fly"
                         ' The converter receives the input and output paths as one argument,
                         ' separated by "|".
                         Dim appName As String = strFlyerName & "|" & outFile
-                        Dim startInfo As New ProcessStartInfo(Application.StartupPath & "\FlyerConvertor.exe", appName)
+                        Dim startInfo As New ProcessStartInfo(Application.StartupPath & "/FlyerConvertor.exe", appName)
 
                         ' Configure the process using the StartInfo properties.
                         startInfo.ErrorDialog = False

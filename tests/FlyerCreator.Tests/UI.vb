@@ -96,7 +96,7 @@ Public Class Dialogs
                                    Try
                                        If Answer IsNot Nothing Then Answer(dialog)
                                    Catch ex As Exception
-                                       Seen.Add("Answer failed: " & ex.Message)
+                                       Seen.Add("Answer failed: " & ex.GetBaseException().ToString())
                                    End Try
                                    If Not dialog.IsDisposed AndAlso dialog.Visible Then dialog.Close()
                                End Sub)

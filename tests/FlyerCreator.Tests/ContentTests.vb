@@ -1,0 +1,196 @@
+<Collection("Program")>
+Public Class ContentTests
+
+    Private ReadOnly program As ProgramFolder
+
+    Public Sub New(ByVal program As ProgramFolder)
+        Me.program = program
+    End Sub
+
+    ''' <summary>Opens a shipped template in step 2 (Design), as Next does.</summary>
+    Private Shared Function Design() As frmMain
+        ' The pointer is kept off the page: Mono sends a removed item the moves queued for it.
+        Cursor.Position = Point.Empty
+        Dim main As frmMain = UI.Start()
+        main.lstTemplateCategory.SelectedItem = "< Portrait >"
+        UI.Raise(main, "btnNext_Click")
+        Assert.True(main.grpData.Visible)
+        Return main
+    End Function
+
+    ''' <summary>Back to step 1 from step 2 or 3.</summary>
+    Private Shared Sub BackToStart(ByVal main As frmMain)
+        Do Until main.grpLayout.Visible
+            UI.Raise(main, "btnBack_Click")
+        Loop
+    End Sub
+
+    Private Shared Function Items(ByVal main As frmMain, ByVal kind As String) As Control()
+        Return main.PicPrintShotcut.Controls.Cast(Of Control).Where(Function(c) c.Tag(13) = kind).ToArray()
+    End Function
+
+    ''' <summary>The copies Preview wrote, which must differ from each other.</summary>
+    Private Function Copies() As String()
+        Dim files As String() = Directory.GetFiles(Path.Combine(program.WorkingPath, "PrintTickets")).Select(AddressOf Path.GetFileName).OrderBy(Function(f) f).ToArray()
+        Dim contents = files.Select(Function(f) Convert.ToBase64String(File.ReadAllBytes(Path.Combine(program.WorkingPath, "PrintTickets", f))))
+        Assert.Equal(files.Length, contents.Distinct().Count())
+        Return files
+    End Function
+
+    <Fact>
+    Public Sub TicketNumbersAreNumberedOnePicturePerCopyOnPreview()
+        UI.Run(Sub()
+                   Using dialogs As New Dialogs
+                       Dim main As frmMain = Design()
+                       Try
+                           dialogs.Answer = Sub(d)
+                                                Dim ticket As dlgTicketNumber = TryCast(d, dlgTicketNumber)
+                                                If ticket Is Nothing Then Exit Sub
+                                                ticket.txtPrefix.Text = "No. "
+                                                ticket.txtNumberPattern.Text = "000"
+                                                ticket.txtStartNumber.Text = If(ticket.EditMode, "7", "5")
+                                                ticket.txtIncrement.Text = "2"
+                                                ticket.NumberOfCopiesNumericUpDown.Value = 3
+                                                UI.Raise(ticket, "OK_Button_Click")
+                                            End Sub
+                           main.TSbtnPlugins.DropDownItems(0).PerformClick()
+                           Dim item As Control = Items(main, "Ticket Number").Single()
+                           Assert.Equal({"No. 005", "No. |000||5|2"}, {item.Tag(6), item.Tag(14)})
+                           ' The dialog shown again is a dialog the first watch has already handled.
+                           Using again As New Dialogs With {.Answer = dialogs.Answer}
+                               main.DynaDblClick(item, EventArgs.Empty)
+                           End Using
+                           item = Items(main, "Ticket Number").Single()
+                           Assert.Equal({"No. 007", "No. |000||7|2"}, {item.Tag(6), item.Tag(14)})
+
+                           UI.Raise(main, "btnNext_Click")
+                           Assert.True(main.grpPreview.Visible)
+                           Assert.Equal({"Ticket0.Jpg", "Ticket1.Jpg", "Ticket2.Jpg"}, Copies())
+                           Assert.Equal("No. 011", item.Tag(6))
+                           UI.Raise(main, "btnBack_Click")
+
+                           ' A ticket number on the page refuses a database field.
+                           main.TSbtnPlugins.DropDownItems(1).PerformClick()
+                           Assert.Equal("MessageBoxForm: " & String.Format(LanguageKeyWords.msgIfTicketAndNeedDB, Environment.NewLine), dialogs.Seen.Last())
+                           Assert.Empty(Items(main, "Database Field"))
+                       Finally
+                           BackToStart(main)
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ACsvSourceIsMergedOnePicturePerTickedRecipient()
+        Dim source As String = Path.Combine(program.Home, "guests.csv")
+        File.WriteAllText(source, "Name,City" & vbLf & "Ann,Paris" & vbLf & "Bob,Rome" & vbLf & "Cy,""Oslo, NO""" & vbLf)
+        UI.Run(Sub()
+                   Using dialogs As New Dialogs
+                       Dim main As frmMain = Design()
+                       Try
+                           Dim wizard As dlgDynamicTextWizard = FlyerCreator.My.MyProject.Forms.dlgDynamicTextWizard
+                           Dim recipients As frmMailMergeRecipients = FlyerCreator.My.MyProject.Forms.frmMailMergeRecipients
+                           dialogs.Answer = Sub(d)
+                                                If d Is wizard Then
+                                                    UI.Raise(wizard, "btnBrowseOrChoose_Click")
+                                                    Assert.Equal({"F1", "F2"}, wizard.lstBoxMergeFields.Items.Cast(Of String))
+                                                    ' The header line and Bob are left out.
+                                                    recipients.GrdMailMergeRecipients.Rows(0).Cells(0).Value = 0
+                                                    recipients.GrdMailMergeRecipients.Rows(2).Cells(0).Value = 0
+                                                    UI.Raise(recipients, "OK_Button_Click")
+                                                    wizard.lstBoxMergeFields.SelectedItem = "F2"
+                                                    UI.Raise(wizard, "OK_Button_Click")
+                                                ElseIf d.Text = wizard.DlgOpenDataFile.Title Then
+                                                    wizard.DlgOpenDataFile.FileName = source
+                                                    d.DialogResult = DialogResult.OK
+                                                End If
+                                            End Sub
+                           main.AddNewToolStripMenuItem.DropDownItems(1).PerformClick()
+                           Assert.True(Items(main, "Database Field").Length = 1, String.Join(vbLf, dialogs.Seen))
+                           Dim item As Control = Items(main, "Database Field").Single()
+                           Assert.Equal({"<<F2>>", source & "|" & program.Home & "|F2"}, {item.Tag(6), item.Tag(14)})
+
+                           ' A database field on the page refuses a ticket number.
+                           main.TSbtnPlugins.DropDownItems(0).PerformClick()
+                           Assert.Equal("MessageBoxForm: " & String.Format(LanguageKeyWords.msgIfDBAndNeedTicket, Environment.NewLine), dialogs.Seen.Last())
+                           Assert.Empty(Items(main, "Ticket Number"))
+
+                           UI.Raise(main, "btnNext_Click")
+                           Assert.Equal({"Ann", "Cy"}, dtRecipientsCopy.Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+                           Assert.Equal({"Ticket0.Jpg", "Ticket1.Jpg"}, Copies().Take(2))
+                           UI.Raise(main, "btnBack_Click")
+                           Assert.Equal("<<F2>>", item.Tag(6))
+                       Finally
+                           BackToStart(main)
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub APluginLineOfATextKindBecomesATextItem()
+        Dim plugin As String = Path.Combine(Application.StartupPath, "Plugins", "slogan.sh")
+        File.WriteAllText(plugin, "#!/bin/sh" & vbLf & "echo ""Text|Add Slogan|Big Sale|$1""" & vbLf)
+        Process.Start("chmod", "+x """ & plugin & """").WaitForExit()
+        Try
+            UI.Run(Sub()
+                       Dim main As frmMain = Design()
+                       Try
+                           UI.Raise(main, "PluginSelect", New ToolStripMenuItem("Add Slogan") With {.Tag = "Add Slogan", .AccessibleDescription = "slogan.sh"})
+                           Dim item As Control = Items(main, "Add Slogan").Single()
+                           Assert.StartsWith("label", item.Name)
+                           Assert.Equal({"Big Sale", "Text|Add Slogan|Big Sale||||300|False|English" & vbLf}, {item.Tag(6), item.Tag(14)})
+                       Finally
+                           BackToStart(main)
+                       End Try
+                   End Sub)
+        Finally
+            File.Delete(plugin)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnOldTemplateOnTheCommandLineIsConvertedAndLoaded()
+        ' An old template: a zip of 1.xml (dsAlbumPage) with a background and one picture, and their files.
+        Dim home As String = Directory.CreateDirectory(Path.Combine(program.Home, "old")).FullName
+        Dim old As String = Path.Combine(home, "Old Party.fly")
+        Using zip As New Compression.ZipArchive(File.Create(old), Compression.ZipArchiveMode.Create)
+            Using xml As New StreamWriter(zip.CreateEntry("1.xml").Open())
+                xml.Write("<dsAlbumPage xmlns=""http://tempuri.org/dsAlbumPage.xsd"">" &
+                          "<tblAlbumPage><objName>BGImage</objName><objImagePath>bg.png</objImagePath><objTemplateSize>8.5X11</objTemplateSize><objTemplateZoomFactor>1</objTemplateZoomFactor></tblAlbumPage>" &
+                          "<tblAlbumPage><objName>pictureBox1</objName><objImagePath>p1.png</objImagePath><objXLoc>10</objXLoc><objYLoc>20</objYLoc><objWidth>40</objWidth><objHeight>30</objHeight><objAngle>0</objAngle><objOutline>0</objOutline><objOutlineColor>Black</objOutlineColor><objShadow>0</objShadow><objShadowColor>Black</objShadowColor><objShadowDirection>1</objShadowDirection></tblAlbumPage></dsAlbumPage>")
+            End Using
+            For Each picture In {"bg.png", "p1.png"}
+                Using bmp As New Bitmap(40, 30), png As Stream = zip.CreateEntry(picture).Open()
+                    bmp.Save(png, Imaging.ImageFormat.Png)
+                End Using
+            Next
+        End Using
+        ' The converter runs beside the program, so the program runs from its own folder here.
+        Using display As New OwnDisplay()
+            Using running As Process = display.StartProgram(Path.Combine(program.Built, "FlyerCreator.exe"), home, """" & old & """")
+                Try
+                    ' The translate prompt is answered Yes until the converted file is there.
+                    Dim converted As String = Path.Combine(home, "Old Party_v3.fly")
+                    Dim loaded As String = Path.Combine(home, "Easy Flyer Creator", "CurrentFlyer", "p1.png")
+                    For attempt = 1 To 60
+                        If File.Exists(converted) Then Exit For
+                        display.Xdotool("search --onlyvisible --name ^Yes$ mousemove --window %1 5 5 click 1")
+                        Threading.Thread.Sleep(1000)
+                    Next
+                    For attempt = 1 To 30
+                        If File.Exists(loaded) Then Exit For
+                        Threading.Thread.Sleep(1000)
+                    Next
+                    display.Xdotool("search --sync --onlyvisible --name ""^<< Back$""")
+                    Dim page As New DataSet
+                    page.ReadXml(converted)
+                    Assert.Equal("pictureBox1", page.Tables("Image").Rows(0)("ControlName"))
+                    Assert.True(File.Exists(loaded))
+                Finally
+                    running.Kill()
+                End Try
+            End Using
+        End Using
+    End Sub
+
+End Class
