@@ -200,32 +200,41 @@ Public Class ContentTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Adds an item with the plugin at this Plugins menu index (typing text into it first, if any),
+    ''' checks its line and picture, then re-runs it by a double-click and checks the picture replaced.
+    ''' </summary>
+    Private Sub RoundTrip(ByVal main As frmMain, ByVal index As Integer, ByVal kind As String, ByVal line As String, ByVal text As String)
+        Dim driver As Task = Task.Run(Sub()
+                                          If text <> "" Then Xdo("search --sync --onlyvisible --name ^Text$ mousemove --window %1 110 9 click 1 sleep 0.5 type " & text)
+                                          If text <> "" Then Xdo("key Tab sleep 1")
+                                          Xdo("search --sync --onlyvisible --name ^Apply$ sleep 1 mousemove --window %1 10 10 click 1 mousemove 0 0")
+                                      End Sub)
+        main.TSbtnPlugins.DropDownItems(index).PerformClick()
+        driver.Wait()
+        Dim item As PictureBoxEx = Items(main, kind).Single()
+        Dim picture As String = item.ImageLocation
+        Assert.Matches(line, item.Tag(14))
+        Assert.Equal(Path.Combine(program.WorkingPath, "CurrentFlyer", item.Tag(14).Split("|"c)(2)), picture.Replace("\", "/"))
+
+        ' Edit: the plugin gets the line back, shows it, and Apply gives a new picture.
+        Threading.Thread.Sleep(1000)
+        driver = Task.Run(Sub() Xdo("search --sync --onlyvisible --name ^Apply$ sleep 1 mousemove --window %1 10 10 click 1 mousemove 0 0"))
+        main.DynaDblClick(item, EventArgs.Empty)
+        driver.Wait()
+        Assert.NotEqual(picture, item.ImageLocation)
+        Assert.True(File.Exists(item.ImageLocation))
+        Assert.False(File.Exists(picture))
+    End Sub
+
     <Fact>
     Public Sub ThePluginsLineBecomesAPictureItemAndADoubleClickRerunsIt()
         UI.Run(Sub()
                    Using dialogs As New Dialogs
                        Dim main As frmMain = Design()
                        Try
-                           Dim driver As Task = Task.Run(Sub()
-                                                             Xdo("search --sync --onlyvisible --name ^Text$ mousemove --window %1 110 9 click 1 sleep 0.5 type 12345")
-                                                             Xdo("key Tab sleep 1 search --onlyvisible --name ^Apply$ mousemove --window %1 10 10 click 1 mousemove 0 0")
-                                                         End Sub)
-                           main.TSbtnPlugins.DropDownItems(3).PerformClick()
-                           Assert.True(dialogs.Seen.Count = 0, String.Join(vbLf, dialogs.Seen))
-                           driver.Wait()
-                           Dim item As PictureBoxEx = Items(main, "Add Barcode").Single()
-                           Dim picture As String = item.ImageLocation
-                           Assert.Matches("^Picture\|Add Barcode\|Barcode[0-9_]+\.png\|300\|False\|English\|simpleBarcodes\|12345\|", item.Tag(14))
-                           Assert.Equal(Path.Combine(program.WorkingPath, "CurrentFlyer", item.Tag(14).Split("|"c)(2)), picture.Replace("\", "/"))
-
-                           ' Edit: the plugin gets the line back, shows it, and Apply gives a new picture.
-                           Threading.Thread.Sleep(1000)
-                           driver = Task.Run(Sub() Xdo("search --sync --onlyvisible --name ^Apply$ sleep 1 mousemove --window %1 10 10 click 1 mousemove 0 0"))
-                           main.DynaDblClick(item, EventArgs.Empty)
-                           driver.Wait()
-                           Assert.NotEqual(picture, item.ImageLocation)
-                           Assert.True(File.Exists(item.ImageLocation))
-                           Assert.False(File.Exists(picture))
+                           RoundTrip(main, 3, "Add Barcode", "^Picture\|Add Barcode\|Barcode[0-9_]+\.png\|300\|False\|English\|simpleBarcodes\|12345\|", "12345")
+                           RoundTrip(main, 2, "Add Maps", "^Picture\|Add Maps\|Map_[0-9_]+\.jpg\|300\|True\|English\|", "")
                            Assert.Empty(dialogs.Seen)
                        Finally
                            BackToStart(main)
