@@ -167,29 +167,29 @@ Public Class ContentTests
         End Using
         ' The converter runs beside the program, so the program runs from its own folder here.
         Using display As New OwnDisplay()
-            Using running As Process = display.StartProgram(Path.Combine(program.Built, "FlyerCreator.exe"), home, """" & old & """")
-                Try
-                    ' The translate prompt is answered Yes until the converted file is there.
-                    Dim converted As String = Path.Combine(home, "Old Party_v3.fly")
-                    Dim loaded As String = Path.Combine(home, "Easy Flyer Creator", "CurrentFlyer", "p1.png")
-                    For attempt = 1 To 60
-                        If File.Exists(converted) Then Exit For
-                        display.Xdotool("search --onlyvisible --name ^Yes$ mousemove --window %1 5 5 click 1")
-                        Threading.Thread.Sleep(1000)
-                    Next
-                    For attempt = 1 To 30
-                        If File.Exists(loaded) Then Exit For
-                        Threading.Thread.Sleep(1000)
-                    Next
-                    display.Xdotool("search --sync --onlyvisible --name ""^<< Back$""")
-                    Dim page As New DataSet
-                    page.ReadXml(converted)
-                    Assert.Equal("pictureBox1", page.Tables("Image").Rows(0)("ControlName"))
-                    Assert.True(File.Exists(loaded))
-                Finally
-                    running.Kill()
-                End Try
-            End Using
+            Dim running As Process = Nothing
+            Try
+                ' The translate prompt is answered Yes until the converted file is there (the program
+                ' is started again should its display not take it yet).
+                Dim converted As String = Path.Combine(home, "Old Party_v3.fly")
+                Dim loaded As String = Path.Combine(home, "Easy Flyer Creator", "CurrentFlyer", "p1.png")
+                For attempt = 1 To 60
+                    If File.Exists(converted) Then Exit For
+                    If running Is Nothing OrElse running.HasExited Then running = display.StartProgram(Path.Combine(program.Built, "FlyerCreator.exe"), home, """" & old & """")
+                    display.Xdotool("search --onlyvisible --name ^Yes$ mousemove --window %1 5 5 click 1")
+                    Threading.Thread.Sleep(1000)
+                Next
+                For attempt = 1 To 30
+                    If File.Exists(loaded) Then Exit For
+                    Threading.Thread.Sleep(1000)
+                Next
+                Dim page As New DataSet
+                page.ReadXml(converted)
+                Assert.Equal("pictureBox1", page.Tables("Image").Rows(0)("ControlName"))
+                Assert.True(File.Exists(loaded))
+            Finally
+                If running IsNot Nothing AndAlso Not running.HasExited Then running.Kill()
+            End Try
         End Using
     End Sub
 

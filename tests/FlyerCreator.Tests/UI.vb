@@ -139,7 +139,7 @@ Public Class OwnDisplay
         Dim start As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False}
         start.EnvironmentVariables("DISPLAY") = Name
         Using tool As Process = Process.Start(start)
-            tool.WaitForExit()
+            If Not tool.WaitForExit(60000) Then tool.Kill()
         End Using
     End Sub
 
