@@ -7,24 +7,6 @@ Public Class ContentTests
         Me.program = program
     End Sub
 
-    ''' <summary>Opens a shipped template in step 2 (Design), as Next does.</summary>
-    Private Shared Function Design() As frmMain
-        ' The pointer is kept off the page: Mono sends a removed item the moves queued for it.
-        Cursor.Position = Point.Empty
-        Dim main As frmMain = UI.Start()
-        main.lstTemplateCategory.SelectedItem = "< Portrait >"
-        UI.Raise(main, "btnNext_Click")
-        Assert.True(main.grpData.Visible)
-        Return main
-    End Function
-
-    ''' <summary>Back to step 1 from step 2 or 3.</summary>
-    Private Shared Sub BackToStart(ByVal main As frmMain)
-        Do Until main.grpLayout.Visible
-            UI.Raise(main, "btnBack_Click")
-        Loop
-    End Sub
-
     Private Shared Function Items(ByVal main As frmMain, ByVal kind As String) As Control()
         Return main.PicPrintShotcut.Controls.Cast(Of Control).Where(Function(c) c.Tag(13) = kind).ToArray()
     End Function
@@ -41,7 +23,7 @@ Public Class ContentTests
     Public Sub TicketNumbersAreNumberedOnePicturePerCopyOnPreview()
         UI.Run(Sub()
                    Using dialogs As New Dialogs
-                       Dim main As frmMain = Design()
+                       Dim main As frmMain = UI.Design("< Portrait >")
                        Try
                            dialogs.Answer = Sub(d)
                                                 Dim ticket As dlgTicketNumber = TryCast(d, dlgTicketNumber)
@@ -74,7 +56,7 @@ Public Class ContentTests
                            Assert.Equal("MessageBoxForm: " & String.Format(LanguageKeyWords.msgIfTicketAndNeedDB, Environment.NewLine), dialogs.Seen.Last())
                            Assert.Empty(Items(main, "Database Field"))
                        Finally
-                           BackToStart(main)
+                           UI.BackToStart()
                        End Try
                    End Using
                End Sub)
@@ -86,7 +68,7 @@ Public Class ContentTests
         File.WriteAllText(source, "Name,City" & vbLf & "Ann,Paris" & vbLf & "Bob,Rome" & vbLf & "Cy,""Oslo, NO""" & vbLf)
         UI.Run(Sub()
                    Using dialogs As New Dialogs
-                       Dim main As frmMain = Design()
+                       Dim main As frmMain = UI.Design("< Portrait >")
                        Try
                            Dim wizard As dlgDynamicTextWizard = FlyerCreator.My.MyProject.Forms.dlgDynamicTextWizard
                            Dim recipients As frmMailMergeRecipients = FlyerCreator.My.MyProject.Forms.frmMailMergeRecipients
@@ -121,7 +103,7 @@ Public Class ContentTests
                            UI.Raise(main, "btnBack_Click")
                            Assert.Equal("<<F2>>", item.Tag(6))
                        Finally
-                           BackToStart(main)
+                           UI.BackToStart()
                        End Try
                    End Using
                End Sub)
@@ -133,14 +115,14 @@ Public Class ContentTests
         Process.Start("chmod", "+x """ & plugin & """").WaitForExit()
         Try
             UI.Run(Sub()
-                       Dim main As frmMain = Design()
+                       Dim main As frmMain = UI.Design("< Portrait >")
                        Try
                            UI.Raise(main, "PluginSelect", New ToolStripMenuItem("Add Slogan") With {.Tag = "Add Slogan", .AccessibleDescription = "slogan.sh"})
                            Dim item As Control = Items(main, "Add Slogan").Single()
                            Assert.StartsWith("label", item.Name)
                            Assert.Equal({"Big Sale", "Text|Add Slogan|Big Sale||||300|False|English" & vbLf}, {item.Tag(6), item.Tag(14)})
                        Finally
-                           BackToStart(main)
+                           UI.BackToStart()
                        End Try
                    End Sub)
         Finally
@@ -231,13 +213,13 @@ Public Class ContentTests
     Public Sub ThePluginsLineBecomesAPictureItemAndADoubleClickRerunsIt()
         UI.Run(Sub()
                    Using dialogs As New Dialogs
-                       Dim main As frmMain = Design()
+                       Dim main As frmMain = UI.Design("< Portrait >")
                        Try
                            RoundTrip(main, 3, "Add Barcode", "^Picture\|Add Barcode\|Barcode[0-9_]+\.png\|300\|False\|English\|simpleBarcodes\|12345\|", "12345")
                            RoundTrip(main, 2, "Add Maps", "^Picture\|Add Maps\|Map_[0-9_]+\.jpg\|300\|True\|English\|", "")
                            Assert.Empty(dialogs.Seen)
                        Finally
-                           BackToStart(main)
+                           UI.BackToStart()
                        End Try
                    End Using
                End Sub)
@@ -254,7 +236,7 @@ Public Class ContentTests
     Public Sub TheCamerasStillIsAddedAndReplacesAPicture()
         UI.Run(Sub()
                    Using dialogs As New Dialogs
-                       Dim main As frmMain = Design()
+                       Dim main As frmMain = UI.Design("< Portrait >")
                        Try
                            Dim driver As Task = Task.Run(AddressOf TakeStill)
                            UI.Raise(main, "btnAddImageFromCamera_Click")
@@ -280,7 +262,7 @@ Public Class ContentTests
                            Next
                            Assert.Empty(dialogs.Seen)
                        Finally
-                           BackToStart(main)
+                           UI.BackToStart()
                        End Try
                    End Using
                End Sub)
@@ -292,7 +274,7 @@ Public Class ContentTests
         Process.Start(New ProcessStartInfo("ffmpeg", "-loglevel error -f lavfi -i testsrc=duration=5:size=320x240:rate=10 """ & clip & """") With {.UseShellExecute = False}).WaitForExit()
         UI.Run(Sub()
                    Using dialogs As New Dialogs
-                       Dim main As frmMain = Design()
+                       Dim main As frmMain = UI.Design("< Portrait >")
                        Try
                            Dim driver As Task = Task.Run(Sub()
                                                              Xdo("search --sync --onlyvisible --name ""^Video Player"" sleep 1.5")
@@ -306,7 +288,7 @@ Public Class ContentTests
                            Assert.Equal(New Size(640, 480), Image.FromFile(frame.ImageLocation.Replace("\", "/")).Size)
                            Assert.Empty(dialogs.Seen)
                        Finally
-                           BackToStart(main)
+                           UI.BackToStart()
                        End Try
                    End Using
                End Sub)

@@ -17,27 +17,6 @@ Public Class OutputTests
     End Sub
 
     ''' <summary>
-    ''' Opens the landscape template (11 x 8.5 in) into Design, as Next does on step 1.
-    ''' </summary>
-    Private Shared Function Design() As frmMain
-        ' The pointer is kept off the page: Mono sends a removed item the moves queued for it.
-        Cursor.Position = Point.Empty
-        Dim main As frmMain = UI.Start()
-        main.lstTemplateCategory.SelectedItem = "Landscape"
-        UI.Raise(main, "btnNext_Click")
-        Assert.Equal("grpData", main.currentGroup)
-        Return main
-    End Function
-
-    Private Shared Sub BackToStart()
-        Dim main As frmMain = UI.Start()
-        For Each stepBack In {"grpPreview", "grpData"}
-            If main.currentGroup = stepBack Then UI.Raise(main, "btnBack_Click")
-        Next
-        main.lstTemplateCategory.SelectedIndex = 0
-    End Sub
-
-    ''' <summary>
     ''' Runs the Save button's handler with this file chosen in its dialog.
     ''' </summary>
     Private Shared Sub SaveAs(ByVal main As frmMain, ByVal dialogs As Dialogs, ByVal file As String)
@@ -98,7 +77,7 @@ Public Class OutputTests
         Try
             Dim pages As Integer = PrintedPages(Sub()
                                                     Using dialogs As New Dialogs
-                                                        main = Design()
+                                                        main = UI.Design("Landscape")
                                                         ' The preview keeps the page's size where the printer names it alike.
                                                         main.CmbUpdatePageSize.SelectedItem = "A4"
                                                         UI.Raise(main, "btnNext_Click")
@@ -115,7 +94,7 @@ Public Class OutputTests
                                                 End Sub)
             Assert.Equal(1, pages)
         Finally
-            UI.Run(AddressOf BackToStart)
+            UI.Run(AddressOf UI.BackToStart)
         End Try
     End Sub
 
@@ -125,7 +104,7 @@ Public Class OutputTests
         Try
             Dim several As Integer = PrintedPages(Sub()
                                                       Using dialogs As New Dialogs
-                                                          main = Design()
+                                                          main = UI.Design("Landscape")
                                                           main.CmbUpdatePageSize.SelectedItem = "A7"
                                                           dialogs.Answer = Sub(d)
                                                                                Dim ticket As dlgTicketNumber = TryCast(d, dlgTicketNumber)
@@ -154,7 +133,7 @@ Public Class OutputTests
                                                  End Sub)
             Assert.Equal(6, onePerPage)
         Finally
-            UI.Run(AddressOf BackToStart)
+            UI.Run(AddressOf UI.BackToStart)
         End Try
     End Sub
 
@@ -165,12 +144,12 @@ Public Class OutputTests
         Try
             UI.Run(Sub()
                        Using dialogs As New Dialogs
-                           Dim main As frmMain = Design()
+                           Dim main As frmMain = UI.Design("Landscape")
                            Dim page As Func(Of String()) = Function() main.PicPrintShotcut.Controls.Cast(Of Control).Select(Function(c) c.Name & c.Bounds.ToString()).ToArray()
                            Dim saved As String() = page()
                            SaveAs(main, dialogs, file)
                            Assert.True(IO.File.Exists(file), String.Join(vbLf, dialogs.Seen))
-                           BackToStart()
+                           UI.BackToStart()
                            main.GetType().GetField("strCommand", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(main, file)
                            UI.Raise(main, "btnNext_Click")
                            Assert.Equal("[ My Flyer ]", main.lblCurrentFlyerName.Text)
@@ -179,7 +158,7 @@ Public Class OutputTests
                        End Using
                    End Sub)
         Finally
-            UI.Run(AddressOf BackToStart)
+            UI.Run(AddressOf UI.BackToStart)
         End Try
     End Sub
 
@@ -189,7 +168,7 @@ Public Class OutputTests
         Try
             UI.Run(Sub()
                        Using dialogs As New Dialogs
-                           Dim main As frmMain = Design()
+                           Dim main As frmMain = UI.Design("Landscape")
                            For Each extension In {".jpg", ".gif", ".png", ".bmp", ".tiff"}
                                SaveAs(main, dialogs, Path.Combine(folder, "Flyer" & extension))
                                Assert.True(File.Exists(Path.Combine(folder, "Flyer" & extension)), String.Join(vbLf, dialogs.Seen))
@@ -210,7 +189,7 @@ Public Class OutputTests
                        End Using
                    End Sub)
         Finally
-            UI.Run(AddressOf BackToStart)
+            UI.Run(AddressOf UI.BackToStart)
         End Try
     End Sub
 
@@ -219,12 +198,12 @@ Public Class OutputTests
         Try
             UI.Run(Sub()
                        Using dialogs As New Dialogs
-                           UI.Raise(Design(), "btnEmail_Click")
+                           UI.Raise(UI.Design("Landscape"), "btnEmail_Click")
                            Assert.True(dialogs.Seen.Count = 0, String.Join(vbLf, dialogs.Seen))
                        End Using
                    End Sub)
         Finally
-            UI.Run(AddressOf BackToStart)
+            UI.Run(AddressOf UI.BackToStart)
         End Try
         Dim message As String = File.ReadAllText(Path.Combine(program.Home, "Outlook", "Message.txt"))
         Assert.Contains("To: someone@somewhere.com", message)
@@ -248,7 +227,7 @@ Public Class OutputTests
             server.StandardError.ReadLine()
             UI.Run(Sub()
                        Using dialogs As New Dialogs
-                           UI.Raise(Design(), "btnUpload_Click")
+                           UI.Raise(UI.Design("Landscape"), "btnUpload_Click")
                            Dim ftp As frmFTP = FlyerCreator.My.MyProject.Forms.frmFTP
                            Assert.Equal("Party Banner.jpg", ftp.txtFileName.Text)
                            ftp.txtFTPServer.Text = "127.0.0.1:" & port
@@ -265,7 +244,7 @@ Public Class OutputTests
         Finally
             server.Kill()
             FlyerCreator.My.Settings.Reset()
-            UI.Run(AddressOf BackToStart)
+            UI.Run(AddressOf UI.BackToStart)
         End Try
     End Sub
 

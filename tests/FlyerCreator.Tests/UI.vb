@@ -63,6 +63,30 @@ Public NotInheritable Class UI
     End Function
 
     ''' <summary>
+    ''' Opens the first shipped template of this category into step 2 (Design), as Next does on step 1.
+    ''' </summary>
+    Public Shared Function Design(ByVal category As String) As frmMain
+        ' The pointer is kept off the page: Mono sends a removed item the moves queued for it.
+        Cursor.Position = Point.Empty
+        Dim main As frmMain = Start()
+        main.lstTemplateCategory.SelectedItem = category
+        Raise(main, "btnNext_Click")
+        Assert.Equal("grpData", main.currentGroup)
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Back to step 1 from step 2 or 3, with the first category selected again.
+    ''' </summary>
+    Public Shared Sub BackToStart()
+        Dim main As frmMain = Start()
+        For Each stepBack In {"grpPreview", "grpData"}
+            If main.currentGroup = stepBack Then Raise(main, "btnBack_Click")
+        Next
+        main.lstTemplateCategory.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
     ''' Calls a form's event handler (most are Private) the way its control would.
     ''' </summary>
     Public Shared Sub Raise(ByVal target As Object, ByVal handler As String, Optional ByVal sender As Object = Nothing, Optional ByVal e As EventArgs = Nothing)
