@@ -21,6 +21,9 @@ Public Class dlgDynamicTextWizard
     ''' again.
     ''' </summary>
     Private Sub dlgDynamicTextWizard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' A recipients form made before this dialog opened was disabled with the other windows (as Mono
+        ' does), and a disabled form neither takes clicks nor closes.
+        frmMailMergeRecipients.Enabled = True
         If EditMode Then
             OpenDataSource(strDataSourcePath)
         End If

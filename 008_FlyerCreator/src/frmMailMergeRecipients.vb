@@ -89,8 +89,8 @@ Public Class frmMailMergeRecipients
     End Sub
 
     Private Sub SelectAllChkBox(ByVal ActiveVal As Boolean)
-        Dim CheckBoxVal As Integer = 0
-        ' Stored as 1 or 0; CBool reads any nonzero value as ticked.
+        Dim CheckBoxVal As Boolean = False
+        ' Stored as True or False, which the check box cell draws as its tick.
         If ActiveVal = True Then CheckBoxVal = 1 Else CheckBoxVal = 0
         Dim GridRow As DataGridViewRow
         For n = 0 To GrdMailMergeRecipients.Rows.Count - 1

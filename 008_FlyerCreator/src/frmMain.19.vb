@@ -138,6 +138,8 @@ Partial Public Class frmMain
                     ' is added as a picture.
                     Dim MyApp As Process = System.Diagnostics.Process.Start(Application.StartupPath & "/Player/Player.exe", """" & OpenFileDialog1.FileName & """" & "|" & lDpi & "|" & My.Settings.CurrLanguage)
                     Me.WindowState = FormWindowState.Minimized
+                    ' Mono keeps the pointer grab of the click that got here: let go of it, so that the companion takes the mouse.
+                    Capture = True : Capture = False
                     MyApp.WaitForExit()
                     MyApp.Close()
 

@@ -35,6 +35,8 @@ Partial Public Class frmMain
                     ' added only if Player.png exists afterwards.
                     Dim oProcess As Diagnostics.Process = Diagnostics.Process.Start(strFilePath, """" & CType(e.Data.GetData(DataFormats.FileDrop), Array).GetValue(0).ToString & """|" & lDpi & "|" & My.Settings.CurrLanguage)
                     Me.WindowState = Windows.Forms.FormWindowState.Minimized
+                    ' Mono keeps the pointer grab of the click that got here: let go of it, so that the companion takes the mouse.
+                    Capture = True : Capture = False
                     oProcess.WaitForExit()
                     oProcess.Close()
                     Me.WindowState = Windows.Forms.FormWindowState.Normal

@@ -364,6 +364,8 @@ Partial Public Class frmMain
                 procErrData = polOutput.StandardError
                 ' The form waits here until the plugin exits; whatever the plugin writes to
                 ' standard output is its result.
+                ' Mono keeps the pointer grab of the click that got here: let go of it, so that the companion takes the mouse.
+                Capture = True : Capture = False
                 polOutput.WaitForExit()
                 sOuput = procOutData.ReadToEnd()
             End If

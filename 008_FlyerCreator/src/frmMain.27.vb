@@ -441,6 +441,8 @@ Partial Public Class frmMain
         ' blocks this form until the camera program closes.
         proc = Process.Start(strCameraPath, CurPicturebox.ImageLocation.Replace("\", "/") & "|" & lDpi & "|" & My.Settings.CurrLanguage)
         WindowState = FormWindowState.Minimized
+        ' Mono keeps the pointer grab of the click that got here: let go of it, so that the companion takes the mouse.
+        Capture = True : Capture = False
         proc.WaitForExit()
         proc.Close()
         WindowState = FormWindowState.Normal
@@ -452,7 +454,7 @@ Partial Public Class frmMain
             CurPicturebox.ImageLocation = Path.GetDirectoryName(CurPicturebox.ImageLocation) & "\" & Path.GetFileNameWithoutExtension(CurPicturebox.ImageLocation) & ".png"
             CurPicturebox.Load(CurPicturebox.ImageLocation.Replace("\", "/"))
             Try
-                If Not String.Equals(strOldImage, CurPicturebox.ImageLocation, StringComparison.OrdinalIgnoreCase) Then
+                If Not String.Equals(strOldImage.Replace("\", "/"), CurPicturebox.ImageLocation.Replace("\", "/"), StringComparison.OrdinalIgnoreCase) Then
                     File.Delete(strOldImage)
                 End If
             Catch ex As Exception
@@ -472,6 +474,8 @@ Partial Public Class frmMain
             ' the second and third positions. The result is read from camera\camera.png.
             Dim proc As Process = Process.Start(Application.StartupPath & "/camera/camera.exe", "|" & lDpi & "|" & My.Settings.CurrLanguage)
             WindowState = FormWindowState.Minimized
+            ' Mono keeps the pointer grab of the click that got here: let go of it, so that the companion takes the mouse.
+            Capture = True : Capture = False
             proc.WaitForExit()
             proc.Close()
             WindowState = FormWindowState.Normal

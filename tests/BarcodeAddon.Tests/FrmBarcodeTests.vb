@@ -127,6 +127,13 @@ Public Class FrmBarcodeTests
     End Sub
 
     <Fact>
+    Public Sub ATagsEditLineKeepsItsTitle()
+        Dim f As frmBarcode = Nothing
+        Messages(Sub() f = Start("Picture|Add Barcode|Tag1_2_2026_3_4_5.png|300|False|English|MsTag|||Flyer Tag|http://example.org/flyer|2|||False"))
+        Assert.Equal("Flyer Tag", Ctl(f, "txtTitle").Text)
+    End Sub
+
+    <Fact>
     Public Sub PreviewWithAnEmptyTextOrTitleShowsItsMessage()
         ' (Size: under Mono the DropDownList keeps its first item's text with no item selected, so it is never empty.)
         Dim f = Start(NewItem)

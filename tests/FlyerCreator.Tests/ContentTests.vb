@@ -76,6 +76,8 @@ Public Class ContentTests
                                                 If d Is wizard Then
                                                     UI.Raise(wizard, "btnBrowseOrChoose_Click")
                                                     Assert.Equal({"F1", "F2"}, wizard.lstBoxMergeFields.Items.Cast(Of String))
+                                                    ' Every recipient is merged, and its tick shows it.
+                                                    Assert.Equal(True, recipients.GrdMailMergeRecipients.Rows(1).Cells(0).FormattedValue)
                                                     ' The header line and Bob are left out.
                                                     recipients.GrdMailMergeRecipients.Rows(0).Cells(0).Value = 0
                                                     recipients.GrdMailMergeRecipients.Rows(2).Cells(0).Value = 0
@@ -259,6 +261,7 @@ Public Class ContentTests
                                main.AddImageFromcamera.PerformClick()
                                driver.Wait()
                                Assert.Equal(New Size(640, 480), picture.Image.Size)
+                               Assert.True(File.Exists(picture.ImageLocation.Replace("\", "/")))
                            Next
                            Assert.Empty(dialogs.Seen)
                        Finally

@@ -41,13 +41,14 @@ Public Class OutputTests
     End Function
 
     ''' <summary>
-    ''' Runs the print on the UI thread and returns the page count of the PDF the printer writes.
+    ''' Runs the print on the UI thread and returns the page count of the PDF the printer writes
+    ''' (it writes every job under one name, so the print is told by its time).
     ''' </summary>
     Private Shared Function PrintedPages(ByVal print As Action) As Integer
-        Dim before As String() = If(Directory.Exists(PrintedFolder), Directory.GetFiles(PrintedFolder), {})
+        Dim since As Date = Date.UtcNow
         UI.Run(print)
         For attempt = 1 To 600
-            Dim printed As String = If(Directory.Exists(PrintedFolder), Directory.GetFiles(PrintedFolder).Except(before).FirstOrDefault(), Nothing)
+            Dim printed As String = If(Directory.Exists(PrintedFolder), Directory.GetFiles(PrintedFolder).FirstOrDefault(Function(f) File.GetLastWriteTimeUtc(f) >= since), Nothing)
             If printed IsNot Nothing Then
                 Try
                     PrintedPages = PdfPages(printed)

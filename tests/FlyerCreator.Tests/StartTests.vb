@@ -88,12 +88,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub TheLicenceServerStandInRefusesARegistration()
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(root, "All.sln"))
-            root = Path.GetDirectoryName(root.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
-        Dim configuration As String = Path.GetFileName(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)))
-        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(root, "stubs", "RegistrationService", "bin", configuration, "net48", "RegistrationService.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RegistrationService.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Try
             server.StandardOutput.ReadLine()
             UI.Run(Sub()
@@ -109,6 +104,24 @@ Public Class StartTests
                    End Sub)
         Finally
             server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavedSettingsReadBackTheDefaultsOfTheUnassignedOnes()
+        ' As on a first start, there is no saved file yet.
+        FlyerCreator.My.Settings.Save()
+        For Each saved In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Where(Function(f) f.Contains("FlyerCreator.Tests"))
+            File.Delete(saved)
+        Next
+        Try
+            Dim firstStart As New FlyerCreator.My.MySettings()
+            firstStart.TemplatePath = program.Home
+            firstStart.Save()
+            Dim nextStart As New FlyerCreator.My.MySettings()
+            Assert.Equal({"English", program.Home}, {nextStart.CurrLanguage, nextStart.TemplatePath})
+        Finally
+            FlyerCreator.My.Settings.Reset()
         End Try
     End Sub
 

@@ -25,15 +25,34 @@ Public NotInheritable Class UI
         Return created
     End Function
 
+    ''' <summary>
+    ''' A step that has not ended within three minutes fails with the windows on the screen; the
+    ''' companions the program waits on are ended and its dialogs closed, so that the thread goes on.
+    ''' </summary>
     Public Shared Sub Run(ByVal testStep As Action)
         Dim failure As ExceptionDispatchInfo = Nothing
-        host.Invoke(Sub()
-                        Try
-                            testStep()
-                        Catch ex As Exception
-                            failure = ExceptionDispatchInfo.Capture(ex)
-                        End Try
-                    End Sub)
+        Dim running As IAsyncResult = host.BeginInvoke(Sub()
+                                                           Try
+                                                               testStep()
+                                                           Catch ex As Exception
+                                                               failure = ExceptionDispatchInfo.Capture(ex)
+                                                           End Try
+                                                       End Sub)
+        If Not running.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(3)) Then
+            Dim windows As New ProcessStartInfo("xdotool", "search --maxdepth 1 --onlyvisible --name . getwindowname %@") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+            Dim seen As String = Process.Start(windows).StandardOutput.ReadToEnd()
+            For Each child In Directory.GetDirectories("/proc").Where(Function(d) IsNumeric(Path.GetFileName(d)))
+                Try
+                    If File.ReadAllText(Path.Combine(child, "stat")).Split(")"c).Last().Split(" "c)(2) = CStr(Process.GetCurrentProcess().Id) AndAlso
+                       File.ReadAllText(Path.Combine(child, "cmdline")).Contains(Application.StartupPath) Then Process.GetProcessById(CInt(Path.GetFileName(child))).Kill()
+                Catch ex As Exception
+                End Try
+            Next
+            host.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close()))
+            running.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(30))
+            Throw New TimeoutException("The step did not end; on the screen:" & vbLf & seen)
+        End If
+        host.EndInvoke(running)
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
