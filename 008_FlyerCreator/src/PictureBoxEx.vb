@@ -9,6 +9,17 @@ Public Class PictureBoxEx
 
     Public Event TouchInputReceived(ByVal sender As Object, ByVal e As TouchInputEventArgs)
 
+    ''' <summary>
+    ''' Selecting an item gives it the keyboard focus, so that its keys reach the page's handler: Mono
+    ''' focuses a selected control only while the window already holds the focus, and the window
+    ''' holds none once its focused control is hidden (as on Next into Design). An item removed from
+    ''' the page (a deleted one) takes none.
+    ''' </summary>
+    Protected Overrides Sub [Select](ByVal directed As Boolean, ByVal forward As Boolean)
+        MyBase.Select(directed, forward)
+        If Parent IsNot Nothing Then Focus()
+    End Sub
+
     Public Function Register() As Boolean
         Return TouchHandler.Register(Me, AddressOf OnTouchInput)
     End Function
