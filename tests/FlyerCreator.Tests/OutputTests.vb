@@ -244,7 +244,7 @@ Public Class OutputTests
             Assert.Equal(File.ReadAllBytes(Path.Combine(program.WorkingPath, "Print", "Flyer.Jpg")), File.ReadAllBytes(Path.Combine(served, "Party Banner.jpg")))
         Finally
             server.Kill()
-            FlyerCreator.My.Settings.Reset()
+            ProgramFolder.ForgetSettings()
             UI.Run(AddressOf UI.BackToStart)
         End Try
     End Sub

@@ -41,7 +41,17 @@ Public Class ProgramFolder
         File.WriteAllLines(Marker, created)
         Environment.SetEnvironmentVariable("SystemDrive", "")
         Environment.SetEnvironmentVariable("HOMEPATH", Home)
-        FlyerCreator.My.Settings.Reset()
+        ForgetSettings()
+    End Sub
+
+    ''' <summary>
+    ''' Removes the settings the program saved under the test host, as before its first start.
+    ''' </summary>
+    Public Shared Sub ForgetSettings()
+        For Each saved In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Where(Function(f) f.Contains("FlyerCreator.Tests"))
+            File.Delete(saved)
+        Next
+        FlyerCreator.My.Settings.Reload()
     End Sub
 
     Private Shared Sub RemoveLeftovers()

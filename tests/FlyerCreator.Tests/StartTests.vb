@@ -109,11 +109,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub SavedSettingsReadBackTheDefaultsOfTheUnassignedOnes()
-        ' As on a first start, there is no saved file yet.
-        FlyerCreator.My.Settings.Save()
-        For Each saved In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Where(Function(f) f.Contains("FlyerCreator.Tests"))
-            File.Delete(saved)
-        Next
+        ProgramFolder.ForgetSettings()
         Try
             Dim firstStart As New FlyerCreator.My.MySettings()
             firstStart.TemplatePath = program.Home
@@ -121,7 +117,7 @@ Public Class StartTests
             Dim nextStart As New FlyerCreator.My.MySettings()
             Assert.Equal({"English", program.Home}, {nextStart.CurrLanguage, nextStart.TemplatePath})
         Finally
-            FlyerCreator.My.Settings.Reset()
+            ProgramFolder.ForgetSettings()
         End Try
     End Sub
 

@@ -168,13 +168,15 @@ Public Class OwnDisplay
     End Sub
 
     ''' <summary>
-    ''' Starts the built program with these arguments on this display, with the test's working folder.
+    ''' Starts the built program with these arguments on this display, with the test's working folder and
+    ''' settings folder.
     ''' </summary>
     Public Function StartProgram(ByVal exe As String, ByVal home As String, Optional ByVal arguments As String = "") As Process
         Dim start As New ProcessStartInfo("mono", """" & exe & """ " & arguments) With {.UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(exe)}
         start.EnvironmentVariables("DISPLAY") = Name
         start.EnvironmentVariables("SystemDrive") = ""
         start.EnvironmentVariables("HOMEPATH") = home
+        start.EnvironmentVariables("HOME") = home
         Return Process.Start(start)
     End Function
 
