@@ -524,6 +524,10 @@ Partial Public Class frmMain
 #Region "Function InitializePrintPreview"
   Private Function InitializePrintPreview() As Boolean
     PrintPreviewControl1.Document = Nothing
+    ' Mono's preview keeps the pages it computed until told to drop them, and reuses the status
+    ' dialog controller it left on the document, whose dialog is gone.
+    PrintPreviewControl1.InvalidatePreview()
+    docToPrint.PrintController = New StandardPrintController
     ' Margins must be numeric and at most 1 inch; otherwise nothing is rebuilt and False is
     ' returned.
     If IsNumeric(TStxtLeftMargin.Text) = True And IsNumeric(TStxtTopMargin.Text) = True Then

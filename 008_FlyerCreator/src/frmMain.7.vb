@@ -389,8 +389,8 @@ Partial Public Class frmMain
         strPDFFile = SaveFileDialog1.FileName
         Dim PrintPages() As PreviewPageInfo = ppc.GetPreviewPageInfo
         ' Every PDF page takes the size of the first preview page. An empty preview list fails
-        ' here.
-        Dim document As iTextSharp.text.Rectangle = New iTextSharp.text.Rectangle(PrintPages(0).PhysicalSize.Width, PrintPages(0).PhysicalSize.Height)
+        ' here. PhysicalSize is in hundredths of an inch and PDF units are points (1/72 inch).
+        Dim document As iTextSharp.text.Rectangle = New iTextSharp.text.Rectangle(PrintPages(0).PhysicalSize.Width * 72 / 100, PrintPages(0).PhysicalSize.Height * 72 / 100)
         doc = New iTextSharp.text.Document(document, 0, 0, 0, 0)
         Dim writer = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New FileStream(strPDFFile, FileMode.Create))
         doc.Open()
@@ -410,7 +410,7 @@ Partial Public Class frmMain
             Dim jpeg As New MemoryStream()
             Imagecreation.Save(jpeg, ImageFormat.Jpeg)
             itextImage = iTextSharp.text.Image.GetInstance(jpeg.ToArray())
-            itextImage.ScaleAbsolute(PrintPages(CurPrintPage).PhysicalSize.Width, PrintPages(CurPrintPage).PhysicalSize.Height)
+            itextImage.ScaleAbsolute(PrintPages(CurPrintPage).PhysicalSize.Width * 72 / 100, PrintPages(CurPrintPage).PhysicalSize.Height * 72 / 100)
 
             Try
                 doc.Add(itextImage)
@@ -432,29 +432,18 @@ Partial Public Class frmMain
 
     Private Sub CreateTiff4MultiplePages()
         Dim b4merge As Image
-        Dim myImageCodecInfo As ImageCodecInfo
         Dim PrintPages() As PreviewPageInfo = ppc.GetPreviewPageInfo
         ' At least one preview page is required. Page 0 becomes the first frame, and the loop
         ' starts at 1.
         b4merge = PrintPages(0).Image
-        ' Building a multi-page TIFF with GDI+ needs a fixed order. First save the first frame
-        ' with MultiFrame, then call SaveAdd with FrameDimensionPage for each later page. A final
-        ' Flush closes the file.
+        ' libgdiplus has no SaveAdd (and fails saving an image of several frames), so LibTiff.Net
+        ' writes each page as a directory of its own, and Close finishes the file.
         Dim bAfterMerge As Bitmap = New Bitmap(PrintPages(0).PhysicalSize.Width, PrintPages(0).PhysicalSize.Height)
         Dim G As Graphics = Graphics.FromImage(bAfterMerge)
         G.Clear(Color.White)
         G.DrawImage(b4merge, New Rectangle(0, 0, PrintPages(0).PhysicalSize.Width, PrintPages(0).PhysicalSize.Height), New Rectangle(0, 0, PrintPages(0).Image.Width, PrintPages(0).Image.Height), GraphicsUnit.Pixel)
-
-        Dim encoderParams As New EncoderParameters(1)
-        myImageCodecInfo = GetEncoderInfo("image/tiff")
-
-        encoderParams.Param(0) = New EncoderParameter( _
-            System.Drawing.Imaging.Encoder.SaveFlag, CType(EncoderValue.MultiFrame, Long))
-
-        bAfterMerge.Save(SaveFileDialog1.FileName, myImageCodecInfo, encoderParams)
-
-        encoderParams.Param(0) = New EncoderParameter( _
-        System.Drawing.Imaging.Encoder.SaveFlag, CType(EncoderValue.FrameDimensionPage, Long))
+        Dim tif As Tiff = Tiff.Open(SaveFileDialog1.FileName, "w")
+        AddTiffPage(tif, bAfterMerge)
 
         Dim CurPrintPage As Integer = 1
         Dim pageImage As Image
@@ -467,19 +456,41 @@ Partial Public Class frmMain
             g1.Clear(Color.White)
 
             g1.DrawImage(pageImage, New Rectangle(0, 0, PrintPages(CurPrintPage).PhysicalSize.Width, PrintPages(CurPrintPage).PhysicalSize.Height), New Rectangle(0, 0, PrintPages(CurPrintPage).Image.Width, PrintPages(CurPrintPage).Image.Height), GraphicsUnit.Pixel)
-            bAfterMerge.SaveAdd(bc, encoderParams)
+            AddTiffPage(tif, bc)
             g1.Dispose()
             bc.Dispose()
             ' The page image belongs to the preview, so after export the preview cannot redraw it.
             pageImage.Dispose()
             CurPrintPage += 1
         Loop
-        encoderParams.Param(0) = New EncoderParameter( _
-        System.Drawing.Imaging.Encoder.SaveFlag, CType(EncoderValue.Flush, Long))
-        ' Without this Flush the TIFF file is left incomplete and still open.
-        bAfterMerge.SaveAdd(encoderParams)
+        tif.Close()
         G.Dispose()
         b4merge.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the page as the next page of the TIFF file, in 8-bit RGB.
+    ''' </summary>
+    Private Sub AddTiffPage(ByVal tif As Tiff, ByVal page As Bitmap)
+        Dim bits As BitmapData = page.LockBits(New Rectangle(0, 0, page.Width, page.Height), ImageLockMode.ReadOnly, PixelFormat.Format24bppRgb)
+        tif.SetField(TiffTag.IMAGEWIDTH, page.Width)
+        tif.SetField(TiffTag.IMAGELENGTH, page.Height)
+        tif.SetField(TiffTag.SAMPLESPERPIXEL, 3)
+        tif.SetField(TiffTag.BITSPERSAMPLE, 8)
+        tif.SetField(TiffTag.PHOTOMETRIC, Photometric.RGB)
+        tif.SetField(TiffTag.PLANARCONFIG, PlanarConfig.CONTIG)
+        tif.SetField(TiffTag.COMPRESSION, BitMiracle.LibTiff.Classic.Compression.LZW)
+        Dim row(bits.Stride - 1) As Byte
+        For y As Integer = 0 To page.Height - 1
+            Marshal.Copy(bits.Scan0 + y * bits.Stride, row, 0, bits.Stride)
+            ' GDI+ keeps a pixel as blue, green, red and TIFF as red, green, blue.
+            For x As Integer = 0 To page.Width * 3 - 1 Step 3
+                Dim blue As Byte = row(x) : row(x) = row(x + 2) : row(x + 2) = blue
+            Next
+            tif.WriteScanline(row, y)
+        Next
+        page.UnlockBits(bits)
+        tif.WriteDirectory()
     End Sub
 
     ''' <summary>

@@ -62,9 +62,38 @@ Public Class OutputTests
     End Function
 
     ''' <summary>
+    ''' The preview as the control paints it.
+    ''' </summary>
+    Private Shared Function Shown(ByVal preview As Control) As Byte()
+        Using picture As New Bitmap(preview.Width, preview.Height)
+            preview.DrawToBitmap(picture, New Rectangle(Point.Empty, picture.Size))
+            Dim png As New MemoryStream()
+            picture.Save(png, ImageFormat.Png)
+            Return png.ToArray()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Reads a file that Save in the preview writes on a worker thread, which the program does not
+    ''' wait for, until it reads as expected or 60 s pass; gives what it read last.
+    ''' </summary>
+    Private Shared Function Exported(Of T)(ByVal file As String, ByVal read As Func(Of String, T), ByVal expected As T) As T
+        For attempt = 1 To 600
+            Try
+                Exported = read(file)
+                If Exported.Equals(expected) Then Exit Function
+            Catch ex As Exception When attempt < 600
+            End Try
+            Threading.Thread.Sleep(100)
+        Next
+    End Function
+
+    ''' <summary>
     ''' Print's handler with its print dialog confirmed.
     ''' </summary>
     Private Shared Sub Print(ByVal main As frmMain)
+        ' Pressed once the preview shows, as by a user: drawing it runs the same page handler.
+        UI.Settle()
         Using dialogs As New Dialogs With {.Answer = Sub(d) d.DialogResult = DialogResult.OK}
             UI.Raise(main, "btnPrint_Click")
             Assert.True(dialogs.Seen.Count = 1, String.Join(vbLf, dialogs.Seen))
@@ -87,6 +116,11 @@ Public Class OutputTests
                                                         Assert.Equal("A4", main.ToolStripCmbPageSizes.Text)
                                                         Assert.True(main.TSbtnLandscape.Checked)
                                                         Assert.Equal(0, main.ToolStripcmbDocumentStyleOnPage.SelectedIndex)
+                                                        ' The preview follows a change of its settings.
+                                                        Dim first As Byte() = Shown(main.PrintPreviewControl1)
+                                                        main.TStxtLeftMargin.Text = "1"
+                                                        UI.Raise(main, "ToolStriptxtHorizontalSpacingORLeftMargin_Leave")
+                                                        Assert.NotEqual(first, Shown(main.PrintPreviewControl1))
                                                         ' A preview that fails to render says so in a message box.
                                                         Assert.True(dialogs.Seen.Count = 0, String.Join(vbLf, dialogs.Seen))
                                                     End Using
@@ -126,12 +160,28 @@ Public Class OutputTests
                                                       Assert.Equal(1, main.ToolStripcmbDocumentStyleOnPage.SelectedIndex)
                                                       Print(main)
                                                   End Sub)
-            Assert.Equal(1, several)
+            ' Four A7 tickets fit on a page of A4.
+            Assert.Equal(2, several)
             Dim onePerPage As Integer = PrintedPages(Sub()
                                                      main.ToolStripcmbDocumentStyleOnPage.SelectedIndex = 0
                                                      Print(main)
                                                  End Sub)
             Assert.Equal(6, onePerPage)
+            ' Save in the preview writes every page, on the preview's paper.
+            Dim file As String = Path.Combine(Directory.CreateDirectory(Path.Combine(program.Home, "exports")).FullName, "Tickets")
+            Dim save As Action(Of String) = Sub(extension) UI.Run(Sub()
+                                                                       Using dialogs As New Dialogs
+                                                                           main.ToolStripCmbPageSizes.SelectedItem = "US Letter"
+                                                                           SaveAs(main, dialogs, file & extension)
+                                                                           Assert.True(dialogs.Seen.Count = 1, String.Join(vbLf, dialogs.Seen))
+                                                                       End Using
+                                                                   End Sub)
+            save(".tiff")
+            Assert.Equal(6, Exported(file & ".tiff", Function(f) Image.FromFile(f).GetFrameCount(FrameDimension.Page), 6))
+            save(".pdf")
+            Assert.Equal(6, Exported(file & ".pdf", AddressOf PdfPages, 6))
+            Dim letter As iTextSharp.text.Rectangle = New iTextSharp.text.pdf.PdfReader(file & ".pdf").GetPageSize(6)
+            Assert.Equal({612.0F, 792.0F}, {letter.Width, letter.Height}.OrderBy(Function(side) side))
         Finally
             UI.Run(AddressOf UI.BackToStart)
         End Try
