@@ -294,7 +294,7 @@ Public Class OutputTests
             Assert.Equal(File.ReadAllBytes(Path.Combine(program.WorkingPath, "Print", "Flyer.Jpg")), File.ReadAllBytes(Path.Combine(served, "Party Banner.jpg")))
         Finally
             server.Kill()
-            ProgramFolder.ForgetSettings()
+            FlyerCreator.My.Settings.Reset()
             UI.Run(AddressOf UI.BackToStart)
         End Try
     End Sub

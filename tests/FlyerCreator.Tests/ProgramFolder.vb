@@ -42,16 +42,16 @@ Public Class ProgramFolder
         Environment.SetEnvironmentVariable("SystemDrive", "")
         Environment.SetEnvironmentVariable("HOMEPATH", Home)
         ForgetSettings()
+        FlyerCreator.My.Settings.Reload()
     End Sub
 
     ''' <summary>
-    ''' Removes the settings the program saved under the test host, as before its first start.
+    ''' Removes the settings file the program saved under the test host, as before its first start.
     ''' </summary>
     Public Shared Sub ForgetSettings()
         For Each saved In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Where(Function(f) f.Contains("FlyerCreator.Tests"))
             File.Delete(saved)
         Next
-        FlyerCreator.My.Settings.Reload()
     End Sub
 
     Private Shared Sub RemoveLeftovers()
