@@ -367,7 +367,7 @@ Public Class DesignTests
     Public Sub EveryDesignControlIsInReachInTheWindowAtItsStartSize()
         Design("Event Flyer", Sub(main)
                                   ' In reach: the middle of each shown control and toolbar button lies in the client area.
-                                  Dim outside = Function() Descendants(main.grpData).Where(Function(c) c.Visible).Select(Function(c) (c.Name, c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2)))) _
+                                  Dim outside = Function() UI.Descendants(main.grpData).Where(Function(c) c.Visible).Select(Function(c) (c.Name, c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2)))) _
                                                     .Concat(main.ToolStrip2.Items.Cast(Of ToolStripItem).Select(Function(i) (i.Name, main.ToolStrip2.PointToScreen(New Point(i.Bounds.X + i.Width \ 2, i.Bounds.Y + i.Height \ 2))))) _
                                                     .Where(Function(c) Not main.ClientRectangle.Contains(main.PointToClient(c.Item2))).Select(Function(c) c.Item1)
                                   UI.Raise(main, "btnEditPageProperties_Click")
@@ -377,17 +377,13 @@ Public Class DesignTests
                               End Sub)
     End Sub
 
-    Private Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
-    End Function
-
     <Fact>
     Public Sub TheSelectedItemTakesTheKeysDelDeletesIt()
         Design("Event Flyer", Sub(main)
                                   UI.Raise(main, "DynaClick", Item(main, "pictureBox2"))
                                   ' A key goes to the control that holds the focus, through its PreviewKeyDown as the
                                   ' message loop hands it on.
-                                  Dim focused As Control = Assert.Single(Descendants(main).Where(Function(c) c.Focused))
+                                  Dim focused As Control = Assert.Single(UI.Descendants(main).Where(Function(c) c.Focused))
                                   Dim key As Message = Message.Create(focused.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)
                                   Assert.Empty(Watch(Sub() focused.PreProcessControlMessage(key)))
                                   Assert.Null(Item(main, "pictureBox2"))

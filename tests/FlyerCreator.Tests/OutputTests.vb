@@ -23,16 +23,12 @@ Public Class OutputTests
         ' Mono's file dialog takes the name typed in its name box when Save is pressed.
         dialogs.Answer = Sub(d)
                              If d.GetType().Name = "MessageBoxForm" Then Exit Sub
-                             Descendants(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                             UI.Descendants(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
                              d.AcceptButton.PerformClick()
                          End Sub
         UI.Raise(main, "btnSave_Click")
         dialogs.Answer = Nothing
     End Sub
-
-    Private Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
-    End Function
 
     Private Shared Function PdfPages(ByVal file As String) As Integer
         Dim reader As New iTextSharp.text.pdf.PdfReader(file)

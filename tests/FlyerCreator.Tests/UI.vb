@@ -41,9 +41,10 @@ Public NotInheritable Class UI
         If Not running.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(3)) Then
             Dim windows As New ProcessStartInfo("xdotool", "search --maxdepth 1 --onlyvisible --name . getwindowname %@") With {.UseShellExecute = False, .RedirectStandardOutput = True}
             Dim seen As String = Process.Start(windows).StandardOutput.ReadToEnd()
+            Dim testHost As String = CStr(Process.GetCurrentProcess().Id)
             For Each child In Directory.GetDirectories("/proc").Where(Function(d) IsNumeric(Path.GetFileName(d)))
                 Try
-                    If File.ReadAllText(Path.Combine(child, "stat")).Split(")"c).Last().Split(" "c)(2) = CStr(Process.GetCurrentProcess().Id) AndAlso
+                    If File.ReadAllText(Path.Combine(child, "stat")).Split(")"c).Last().Split(" "c)(2) = testHost AndAlso
                        File.ReadAllText(Path.Combine(child, "cmdline")).Contains(Application.StartupPath) Then Process.GetProcessById(CInt(Path.GetFileName(child))).Kill()
                 Catch ex As Exception
                 End Try
@@ -104,6 +105,13 @@ Public NotInheritable Class UI
         Next
         main.lstTemplateCategory.SelectedIndex = 0
     End Sub
+
+    ''' <summary>
+    ''' Every control inside parent, at any depth.
+    ''' </summary>
+    Public Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
+    End Function
 
     ''' <summary>
     ''' Calls a form's event handler (most are Private) the way its control would.
