@@ -229,7 +229,7 @@ Public Class ContentTests
 
     ''' <summary>Picks the stand-in camera, captures a still and sends it.</summary>
     Private Shared Sub TakeStill()
-        Xdo("search --sync --onlyvisible --name ""^Video Source :$"" mousemove --window %1 351 3 click 1 sleep 1 key Down Return sleep 1")
+        Xdo("search --sync --onlyvisible --name ""^Video Source :$"" mousemove --window %1 150 5 click 1 sleep 1 key Down Return sleep 1")
         Xdo("search --onlyvisible --name ^Capture$ mousemove --window %1 20 20 click 1 sleep 2")
         Xdo("search --onlyvisible --name ^Send$ mousemove --window %1 20 20 click 1 mousemove 0 0")
     End Sub
