@@ -21,9 +21,6 @@ Public Class dlgDynamicTextWizard
     ''' again.
     ''' </summary>
     Private Sub dlgDynamicTextWizard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' A recipients form made before this dialog opened was disabled with the other windows (as Mono
-        ' does), and a disabled form neither takes clicks nor closes.
-        frmMailMergeRecipients.Enabled = True
         If EditMode Then
             OpenDataSource(strDataSourcePath)
         End If
@@ -181,6 +178,10 @@ Public Class dlgDynamicTextWizard
         ' The group stays disabled until ShowRecipients re-enables it in its PageLoad/EditMode
         ' branch.
         GrpSelectRecipients.Enabled = False
+        ' Mono's modal loop disabled the window of this form, kept hidden since an earlier visit, with the
+        ' other windows when this dialog opened; setting Enabled anew enables that window again.
+        frmMailMergeRecipients.Enabled = False
+        frmMailMergeRecipients.Enabled = True
         frmMailMergeRecipients.Show()
     End Sub
 

@@ -224,6 +224,10 @@ Partial Public Class frmMain
 
             currentGroup = grpLayout.Name
             grpLayout.Visible = True
+            ' The hidden Design and Preview panels take the sized step's bounds: Mono lays out no hidden
+            ' panel, and keeps the bounds it has when the window is first shown.
+            grpData.Bounds = grpLayout.Bounds
+            grpPreview.Bounds = grpLayout.Bounds
 
             If Not Directory.Exists(FlyerWorkingPath) Then
                 Directory.CreateDirectory(FlyerWorkingPath)

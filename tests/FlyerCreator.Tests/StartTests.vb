@@ -168,4 +168,31 @@ Public Class StartTests
         Assert.Empty(Directory.GetFiles(current))
     End Sub
 
+    <Fact>
+    Public Sub AfterAMaximizedExitDesignFillsTheWindowAtTheNextStart()
+        ' The window is sized from the saved settings before it is first shown, so the program is started twice.
+        Dim exe As String = Path.Combine(program.Built, "FlyerCreator.exe")
+        Dim home As String = Directory.CreateDirectory(Path.Combine(program.Home, "maximized")).FullName
+        Using display As New OwnDisplay()
+            Using running As Process = display.StartProgram(exe, home)
+                display.Xdotool("search --sync --onlyvisible --name ""^Next >>$""")
+                display.Xdotool("key alt+x")
+                Assert.True(running.WaitForExit(30000))
+            End Using
+            Dim saved As String = Directory.GetFiles(home, "user.config", SearchOption.AllDirectories).Single()
+            File.WriteAllText(saved, Regex.Replace(File.ReadAllText(saved), "(""AppMaximized""[^>]*>\s*<value>)False", "$1True"))
+            Using running As Process = display.StartProgram(exe, home)
+                Try
+                    display.Xdotool("search --sync --onlyvisible --name ""^Next >>$"" mousemove --window %1 10 10 click 1")
+                    Dim button As String = display.Xdotool("search --sync --onlyvisible --name ""^Show Page Properties"" sleep 1 getwindowgeometry %1 mousemove --window %1 0 0 getmouselocation")
+                    ' The button at the Design panel's bottom right ends near the right edge of the display (1280 wide).
+                    Dim right As Integer = CInt(Regex.Match(button, "x:(\d+)").Groups(1).Value) + CInt(Regex.Match(button, "Geometry: (\d+)").Groups(1).Value)
+                    Assert.InRange(right, 1280 - 30, 1280)
+                Finally
+                    running.Kill()
+                End Try
+            End Using
+        End Using
+    End Sub
+
 End Class

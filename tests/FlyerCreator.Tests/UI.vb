@@ -188,13 +188,16 @@ Public Class OwnDisplay
         Return Process.Start(start)
     End Function
 
-    Public Sub Xdotool(ByVal arguments As String)
-        Dim start As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False}
+    ''' <summary>Runs xdotool on this display and returns what it printed.</summary>
+    Public Function Xdotool(ByVal arguments As String) As String
+        Dim start As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         start.EnvironmentVariables("DISPLAY") = Name
         Using tool As Process = Process.Start(start)
+            Dim output As Task(Of String) = tool.StandardOutput.ReadToEndAsync()
             If Not tool.WaitForExit(60000) Then tool.Kill()
+            Return output.Result
         End Using
-    End Sub
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         server.Kill()
