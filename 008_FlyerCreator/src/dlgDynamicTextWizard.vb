@@ -432,10 +432,10 @@ Public Class dlgDynamicTextWizard
             myAdapter.Fill(DataSetSelectTable, "SelectedTable")
             myAdapter.Dispose()
             myConnection.Close()
-            ' The flag is set before Close, so it is already true while the form closes.
+            ' The flag is set before the old form is disposed; the new form's Load clears it.
             If frmMailMergeRecipients.Created Then
                 KillOldInstance = True
-                frmMailMergeRecipients.Close()
+                frmMailMergeRecipients.Dispose()
             End If
             ' DataSource is set to Nothing first so the grid drops the previous binding before the
             ' new table is bound.
@@ -452,7 +452,7 @@ Public Class dlgDynamicTextWizard
         ElseIf strDataSourceType = ".csv" Or strDataSourceType = ".txt" Or strDataSourceType = ".tab" Or strDataSourceType = ".doc" Then
             If frmMailMergeRecipients.Created Then
                 KillOldInstance = True
-                frmMailMergeRecipients.Close()
+                frmMailMergeRecipients.Dispose()
             End If
             frmMailMergeRecipients.GrdMailMergeRecipients.DataSource = Nothing
             frmMailMergeRecipients.GrdMailMergeRecipients.DataSource = dtTextRecipients
@@ -587,7 +587,7 @@ Public Class dlgDynamicTextWizard
 
             If frmMailMergeRecipients.Created Then
                 KillOldInstance = True
-                frmMailMergeRecipients.Close()
+                frmMailMergeRecipients.Dispose()
             End If
             frmMailMergeRecipients.GrdMailMergeRecipients.DataSource = Nothing
             frmMailMergeRecipients.GrdMailMergeRecipients.DataSource = DataTableOutlookContacts

@@ -370,6 +370,7 @@ Partial Public Class frmMain
         grpData.Visible = True
         lblEnterData.ForeColor = Color.RoyalBlue
         PrintPreviewControl1.Document = Nothing
+        PrintPreviewControl1.InvalidatePreview()
         btnNext.Enabled = False
 
         For Each o As Control In PicPrintShotcut.Controls

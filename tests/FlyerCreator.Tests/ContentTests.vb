@@ -63,9 +63,11 @@ Public Class ContentTests
     End Sub
 
     <Fact>
-    Public Sub ACsvSourceIsMergedOnePicturePerTickedRecipient()
+    Public Sub ACsvSourceIsMergedOnePicturePerTickedRecipientAndALaterVisitTakesAnotherList()
         Dim source As String = Path.Combine(program.Home, "guests.csv")
         File.WriteAllText(source, "Name,City" & vbLf & "Ann,Paris" & vbLf & "Bob,Rome" & vbLf & "Cy,""Oslo, NO""" & vbLf)
+        Dim other As String = Path.Combine(program.Home, "guests.txt")
+        File.WriteAllText(other, "Dan" & vbTab & "Lima" & vbLf & "Eve" & vbTab & "Kyiv" & vbLf)
         UI.Run(Sub()
                    Using dialogs As New Dialogs
                        Dim main As frmMain = UI.Design("< Portrait >")
@@ -104,6 +106,25 @@ Public Class ContentTests
                            Assert.Equal({"Ticket0.Jpg", "Ticket1.Jpg"}, Copies().Take(2))
                            UI.Raise(main, "btnBack_Click")
                            Assert.Equal("<<F2>>", item.Tag(6))
+
+                           ' Another list on a later visit comes in a recipients window of its own, every row ticked.
+                           dialogs.Answer = Sub(d)
+                                                If d Is wizard Then
+                                                    UI.Raise(wizard, "btnBrowseOrChoose_Click")
+                                                    recipients = FlyerCreator.My.MyProject.Forms.frmMailMergeRecipients
+                                                    Assert.Equal(3, recipients.GrdMailMergeRecipients.Columns.Count)
+                                                    Assert.All(recipients.GrdMailMergeRecipients.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(True, r.Cells(0).FormattedValue))
+                                                    UI.Raise(recipients, "OK_Button_Click")
+                                                    UI.Raise(wizard, "OK_Button_Click")
+                                                ElseIf d.Text = wizard.DlgOpenDataFile.Title Then
+                                                    wizard.DlgOpenDataFile.FileName = other
+                                                    d.DialogResult = DialogResult.OK
+                                                End If
+                                            End Sub
+                           main.AddNewToolStripMenuItem.DropDownItems(1).PerformClick()
+                           Assert.True(Items(main, "Database Field").Length = 1, String.Join(vbLf, dialogs.Seen))
+                           UI.Raise(main, "btnNext_Click")
+                           Assert.Equal({"Dan", "Eve"}, dtRecipientsCopy.Rows.Cast(Of DataRow).Select(Function(r) r(0)))
                        Finally
                            UI.BackToStart()
                        End Try

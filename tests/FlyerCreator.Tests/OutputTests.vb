@@ -130,6 +130,29 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub APreviewAfterBackAndAResizeInDesignShowsThePage()
+        UI.Run(Sub()
+                   Using dialogs As New Dialogs
+                       Dim main As frmMain = UI.Design("Landscape")
+                       Try
+                           UI.Raise(main, "btnNext_Click")
+                           UI.Settle()
+                           UI.Raise(main, "btnBack_Click")
+                           main.mnuMaximize.PerformClick()
+                           UI.Settle()
+                           UI.Raise(main, "btnNext_Click")
+                           UI.Settle()
+                           ' A preview that fails to paint says so in a message box.
+                           Assert.True(dialogs.Seen.Count = 0, String.Join(vbLf, dialogs.Seen))
+                       Finally
+                           main.mnuMaximize.PerformClick()
+                           UI.BackToStart()
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TicketsPrintOnePerPageOrSeveralOnAPage()
         Dim main As frmMain = Nothing
         Try
