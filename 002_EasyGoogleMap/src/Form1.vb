@@ -29,18 +29,16 @@ Public Class Form1
 
             Dim strCommands() As String = strCommand.Split("|")
 
-            If strCommands.Length > 0 Then
-                ' At least six fields are needed here, because indexes 3 and 5 are read whenever
-                ' any text was passed.
+            If strCommands.Length > 5 Then
+                ' At least six fields are needed here, because indexes 3 and 5 are read.
                 intDPI = strCommands(3)
 
                 'set the current language
                 CurrentLanguage = strCommands(5)
                 SetLanguage(strCommands(5))
 
-                ' Indexes up to 10 are read, so a caller passing more than six fields must pass at
-                ' least eleven.
-                If strCommands.Length > 6 Then
+                ' Indexes up to 10 are read, so at least eleven fields are needed.
+                If strCommands.Length > 10 Then
 
                     txtStreet.Text = strCommands(6)
                     txtLong.Text = strCommands(7)
@@ -48,7 +46,7 @@ Public Class Form1
                     txtZoomLevel.Text = strCommands(9)
                     strMapType = strCommands(10)
 
-                    If strCommands.Length > 11 Then
+                    If strCommands.Length > 12 Then
                         frmWidth = Me.Width
                         frmHeight = Me.Height
                         Me.Width = strCommands(11)
@@ -107,8 +105,8 @@ Public Class Form1
             sbUrl.Append("http://maps.google.com/maps?f=q&hl=en&geocode=&q=")
 
             If txtStreet.Text <> String.Empty Then
-                ' Only spaces are turned into "+"; other characters go into the query unescaped.
-                strStreetAddress = txtStreet.Text.Replace(" ", "+")
+                ' The text is escaped for the query, with spaces shown as "+".
+                strStreetAddress = Uri.EscapeDataString(txtStreet.Text).Replace("%20", "+")
                 sbUrl.Append(strStreetAddress & ",+")
             End If
 
@@ -183,7 +181,12 @@ Public Class Form1
             Dim strMapName As String = "Map_" & DateTime.Now.Month & "_" & DateTime.Now.Day & "_" & DateTime.Now.Year & "_" & DateTime.Now.Hour & "_" & DateTime.Now.Minute & "_" & DateTime.Now.Second & ".jpg"
             ' The capture copies pixels from the screen, so it must run while the form is still
             ' shown and before Close.
-            CaptureImage(strMapName)
+            Try
+                CaptureImage(strMapName)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Add Map")
+                Exit Sub
+            End Try
 
             Dim strSettings As String = intDPI & "|" & "True" & "|" & CurrentLanguage & "|" & txtStreet.Text & "|" & txtLong.Text & "|" & txtLat.Text & "|" & txtZoomLevel.Text & "|" & strMapType & "|" & Me.Width & "|" & Me.Height
             ' The result goes to standard output as one "|"-separated line, so a "|" typed into
@@ -199,32 +202,26 @@ Public Class Form1
 
     Private Sub CaptureImage(ByVal strMapFileName As String)
 
-        Dim bmp As Bitmap
-        Dim screenWidth As Integer = webBrowser1.Width
-        Dim screenHeight As Integer = webBrowser1.Height
-        bmp = New Bitmap(screenWidth, screenHeight)
-
         Try
 
             Dim rctRectangle As Rectangle = webBrowser1.ClientRectangle
 
-            Dim bmpCapture As New Bitmap(webBrowser1.ClientRectangle.Width, webBrowser1.ClientRectangle.Height)
-            ' This sets only the DPI stored in the JPEG; the pixel size stays the browser's client
-            ' size.
-            bmpCapture.SetResolution(CSng(intDPI), CSng(intDPI))
-            Dim grpPictureGraphics As Graphics = Graphics.FromImage(bmpCapture)
-            ' Whatever is drawn on screen over the browser at this moment, including other
-            ' windows, ends up in the image.
-            grpPictureGraphics.CopyFromScreen(webBrowser1.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(webBrowser1.Width, webBrowser1.Height))
-            grpPictureGraphics.Dispose()
+            Using bmpCapture As New Bitmap(webBrowser1.ClientRectangle.Width, webBrowser1.ClientRectangle.Height)
+                ' This sets only the DPI stored in the JPEG; the pixel size stays the browser's client
+                ' size.
+                bmpCapture.SetResolution(CSng(intDPI), CSng(intDPI))
+                Using grpPictureGraphics As Graphics = Graphics.FromImage(bmpCapture)
+                    ' Whatever is drawn on screen over the browser at this moment, including other
+                    ' windows, ends up in the image.
+                    grpPictureGraphics.CopyFromScreen(webBrowser1.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(webBrowser1.Width, webBrowser1.Height))
+                End Using
 
-            ' The target folder must already exist; any failure is swallowed and the caller still
-            ' receives the file name.
-            bmpCapture.Save(Environment.GetEnvironmentVariable("SystemDrive") & Environment.GetEnvironmentVariable("HOMEPATH") & "/Easy Flyer Creator/CurrentFlyer/" + strMapFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
-            bmpCapture.Dispose()
+                ' The target folder must already exist; any failure is passed on to the caller.
+                bmpCapture.Save(Environment.GetEnvironmentVariable("SystemDrive") & Environment.GetEnvironmentVariable("HOMEPATH") & "/Easy Flyer Creator/CurrentFlyer/" + strMapFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub

@@ -69,9 +69,10 @@ Public Class Form1Tests
             Assert.Equal(size, f.Size)
         End Using
 
+        ' Fewer than six fields: the form opens with its defaults.
         Using f = NewForm("|||150")
-            Dim ex = Assert.Throws(Of TargetInvocationException)(Sub() Handler(f, "Form1_Load"))
-            Assert.IsType(Of IndexOutOfRangeException)(ex.InnerException)
+            Handler(f, "Form1_Load")
+            Assert.Equal(300, Field(f, "intDPI"))
         End Using
     End Sub
 
