@@ -10,8 +10,8 @@ Public Class TemplateDataSet
     Public Sub Fill(ByVal doc As XmlDocument)
         Dim ds As New DataSet
         Dim bts As Byte()
-        ' Encoding.ASCII turns any non-ASCII character into '?'.
-        bts = Encoding.ASCII.GetBytes(doc.OuterXml)
+        ' Encoding.UTF8 keeps every character of the document.
+        bts = Encoding.UTF8.GetBytes(doc.OuterXml)
         Dim workingstream As New IO.MemoryStream(bts)
         ds.ReadXml(workingstream)
         workingstream.Close()
@@ -24,6 +24,7 @@ Public Class TemplateDataSet
             ds.ReadXml(xmlFile)
             Fill(ds)
         Catch ex As XmlException
+            Throw
         End Try
 
     End Sub
