@@ -191,6 +191,7 @@ Public Class Player
         PlayBtn.Text = strPlayCaption
     End Sub
     Private Sub StopSong()
+        blnIsRewind = False
         PlayerControl.Ctlcontrols.stop()
 
         Duration.Text = "00:00"
@@ -296,7 +297,7 @@ Public Class Player
     End Sub
 
     Private Sub BalanceBar_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles BalanceBar.Scroll
-        PlayerControl.settings.balance = CStr(BalanceBar.Value) & "%"
+        PlayerControl.settings.balance = BalanceBar.Value
     End Sub
 
     Private Sub OpenMenuBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -313,6 +314,8 @@ Public Class Player
     End Sub
 
     Private Sub GrapBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrapBtn.Click
+        Dim objImage As Image = Nothing
+        Dim tImg1 As Bitmap = Nothing
         Try
             Dim newFileName As String
             ' When no clip name is known, the BMP is named player.bmp in storagePath.
@@ -323,7 +326,6 @@ Public Class Player
             md.WriteBitmapBits(PlayerControl.Ctlcontrols.currentPosition, intImageWidht, intImageHeight, newFileName & ".bmp")
             btnSend.Enabled = True
 
-            Dim objImage As Image
             objImage = Image.FromFile(newFileName & ".bmp")
 
             If Not objImage Is Nothing Then
@@ -331,7 +333,7 @@ Public Class Player
                 ' Image.FromFile keeps the BMP locked until Dispose, so the pixels are copied into
                 ' a separate Bitmap. Both are disposed before Close, which lets FormClosing delete
                 ' the tmp folder.
-                Dim tImg1 As New Bitmap(objImage)
+                tImg1 = New Bitmap(objImage)
                 'create new bitmap with valid pixel format
                 tImg1.SetResolution(intDPI, intDPI)
                 ' From here on fileName holds the output PNG path, no longer the clip path.
@@ -351,6 +353,8 @@ Public Class Player
         Catch ex As Exception
             ' On any failure Send stays disabled and the form stays open for another try.
             btnSend.Enabled = False
+            If tImg1 IsNot Nothing Then tImg1.Dispose()
+            If objImage IsNot Nothing Then objImage.Dispose()
             MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try
@@ -713,7 +717,7 @@ Public Class Player
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
         Try
             ' This always reads storagePath\player.bmp. A missing or unreadable file lands in the
-            ' empty Catch, and nothing is written or closed.
+            ' Catch, which shows the error, and nothing is written or closed.
             Dim newFileName As String = storagePath & "player.bmp"
             Dim objImage As Image
             objImage = Image.FromFile(newFileName)
@@ -737,7 +741,7 @@ Public Class Player
                 Me.Close()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -752,7 +756,7 @@ Public Class Player
 
     End Sub
     Private Sub PlayerControl_PlayStateChange(ByVal sender As Object, ByVal e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles PlayerControl.PlayStateChange
-
+        If e.newState = WMPPlayState.wmppsMediaEnded Then blnIsRewind = False
         If PlayerControl.playState = WMPPlayState.wmppsStopped Then
             Duration.Text = "00:00"
             DurationTimer.Enabled = False
@@ -761,7 +765,7 @@ Public Class Player
             PlayBtn.Image = My.Resources.player_play_32
             PlayBtn.Text = strPlayCaption
             ' A Rewind that runs back until the control stops reloads the clip through GetFile and
-            ' starts it from the beginning. The flag is cleared only after the reload.
+            ' starts it from the beginning. Stop and the end of the clip clear the flag beforehand.
             If blnIsRewind = True Then
                 PlayerControl.Ctlcontrols.fastReverse()
                 StopSong()

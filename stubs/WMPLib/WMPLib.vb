@@ -9,6 +9,7 @@ Namespace WMPLib
         wmppsStopped = 1
         wmppsPaused = 2
         wmppsPlaying = 3
+        wmppsMediaEnded = 8
         wmppsTransitioning = 9
         wmppsReady = 10
     End Enum
@@ -113,6 +114,8 @@ Namespace WMPLib
             If state = WMPPlayState.wmppsTransitioning Then
                 Move(1, WMPPlayState.wmppsPlaying)
             ElseIf currentPosition >= media.duration Or (rate < 0 And currentPosition <= 0) Then
+                ' A clip played to its end passes MediaEnded on its way to Stopped.
+                If rate > 0 Then Move(rate, WMPPlayState.wmppsMediaEnded)
                 [stop]()
             End If
         End Sub

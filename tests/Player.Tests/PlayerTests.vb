@@ -53,20 +53,44 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub AfterRewindTheClipsEndReloadsItAndPlaysAgain()
+    Public Sub TheBalanceBarSetsThePlayersBalance()
         Open()
-        ' Rewind, then a seek to 90 % so that the clip soon runs out.
-        Press("OpenBtn_Click")
-        Item(Of HScrollBar)("PlayBar").Value = 90
-        Press("PlayBar_Scroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 90))
+        Item(Of TrackBar)("BalanceBar").Value = 40
+        Press("BalanceBar_Scroll")
+        Assert.Equal(40, Player.settings.balance)
+    End Sub
+
+    <Fact>
+    Public Sub AfterRewindTheClipIsReloadedWhenThePlayerRunsBackToTheStartButNotAtItsEnd()
+        Open()
         Dim rewinding As FieldInfo = GetType(AlnoRo.Player).GetField("blnIsRewind", Hidden)
+        ' Rewind while the player scans back, until it stops at the start: the clip plays again.
+        Press("OpenBtn_Click")
+        Player.Ctlcontrols.fastReverse()
         Dim until As Date = Now.AddSeconds(5)
-        Do While rewinding.GetValue(form) And Now < until
+        Do While (rewinding.GetValue(form) Or Player.playState <> WMPPlayState.wmppsPlaying) And Now < until
             Application.DoEvents()
         Loop
         Assert.False(rewinding.GetValue(form))
-        Assert.NotEqual(WMPPlayState.wmppsStopped, Player.playState)
+        Assert.Equal(WMPPlayState.wmppsPlaying, Player.playState)
         Assert.InRange(Player.Ctlcontrols.currentPosition, 0, 0.5)
+
+        ' Rewind, then a seek to 90 % so that the clip soon runs out: it stays stopped.
+        Press("OpenBtn_Click")
+        Item(Of HScrollBar)("PlayBar").Value = 90
+        Press("PlayBar_Scroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 90))
+        until = Now.AddSeconds(5)
+        Do While Player.playState <> WMPPlayState.wmppsStopped And Now < until
+            Application.DoEvents()
+        Loop
+        Assert.Equal(WMPPlayState.wmppsStopped, Player.playState)
+        Assert.False(rewinding.GetValue(form))
+
+        ' Rewind, then Stop: the clip stays stopped.
+        Press("PlayBtn_Click")
+        Press("OpenBtn_Click")
+        Press("StopBtn_Click")
+        Assert.Equal(WMPPlayState.wmppsStopped, Player.playState)
     End Sub
 
     <Fact>
