@@ -28,7 +28,7 @@ Public Class frmFTP
             'Upload successful - save settings
             My.Settings.FTPServer = txtFTPServer.Text
             My.Settings.UserName = txtUserName.Text
-            If chkSavePassword.Checked Then My.Settings.Password = TripleDESEncode(txtPassword.Text, "efcFTPpassword")
+            If chkSavePassword.Checked Then My.Settings.Password = TripleDESEncode(txtPassword.Text, "efcFTPpassword") Else My.Settings.Password = ""
             My.Settings.FileName = txtFileName.Text
             My.Settings.Save()
 
