@@ -3,7 +3,7 @@ Public Class frmHeaderDelimiter
         Me.DialogResult = DialogResult.OK
         ' Hide before loading, so the dialog leaves the screen while the wizard table fills.
         Me.Hide()
-        dlgDynamicTextWizard.txtTab2DataTable(strDataSourcePath, CChar(CmbFieldDelimiter.SelectedText), False)
+        dlgDynamicTextWizard.txtTab2DataTable(strDataSourcePath, CChar(CmbFieldDelimiter.Text), False)
     End Sub
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
