@@ -85,6 +85,8 @@ Partial Public Class frmMain
 
             Dim sngTextHeight As Double = oTextSize.Height
             Dim sngTextWidth As Double = oTextSize.Width
+            G.Dispose()
+            oldImage.Dispose()
 
             ' Unrotated text gets a canvas of exactly the measured size. Rotated text gets a
             ' square whose side is the text width, leaving room to turn the text about the centre.
@@ -418,6 +420,8 @@ Partial Public Class frmMain
                 SolidShadowBrush = New SolidBrush(Color.FromArgb(255, btnImgShadowColor.BackColor))
                 g.FillRectangle(SolidShadowBrush, 0, 0, bmpShadow.Width, bmpShadow.Height)
                 g.Save()
+                g.Dispose()
+                SolidShadowBrush.Dispose()
                 g = Nothing
                 pic.Image = bmpShadow
                 ImageShadowEffect1 = bmpShadow
@@ -471,6 +475,8 @@ Partial Public Class frmMain
             SolidShadowBrush = New SolidBrush(Color.FromArgb(255, btnImgOutLineColor.BackColor))
             g.FillRectangle(SolidShadowBrush, 0, 0, bmpShadow.Width, bmpShadow.Height)
             g.Save()
+            g.Dispose()
+            SolidShadowBrush.Dispose()
             g = Nothing
 
             pic.Image = bmpShadow
