@@ -348,6 +348,7 @@ Partial Public Class frmMain
                     ' MergeTemplateWithTickets stamps them separately onto each copy.
                     If curCtrl.Tag(13) <> "Ticket Number" And curCtrl.Tag(13) <> "Database Field" Then
                         Me.ReDrawTextEffectsImage(curCtrl.Name, CurPictureBM)
+                        CurDestBM.Dispose()
                         CurDestBM = CurPictureBM.Image.Clone
                         ' Page positions are stored at the current zoom percentage, so they are
                         ' scaled back to full size. At a zoom of 50, a Left of 150 lands at 300.
@@ -360,6 +361,7 @@ Partial Public Class frmMain
                     Dim r As New RectangleF(CurPictureBM.Left / Me.lPageZoomFactor * 100, CurPictureBM.Top / Me.lPageZoomFactor * 100, CurPictureBM.Width / Me.lPageZoomFactor * 100, CurPictureBM.Height / Me.lPageZoomFactor * 100)
                     CurDestG.DrawImage(CurDestBM, r)
                 End If
+                TempImage.Dispose()
                 TempImage = CurSrcBM.Clone
                 CurDestG.Dispose()
                 CurSrcBM.Dispose()
@@ -435,10 +437,12 @@ Partial Public Class frmMain
                     ' Tag(6) has just been replaced with this copy's text, so the label image is
                     ' redrawn before it is copied.
                     Me.ReDrawTextEffectsImage(curCtrl.Name, CurPictureBM)
+                    CurDestBM.Dispose()
                     CurDestBM = CurPictureBM.Image.Clone
                     Dim r As New RectangleF(CurPictureBM.Left / Me.lPageZoomFactor * 100, CurPictureBM.Top / Me.lPageZoomFactor * 100, CurPictureBM.Width, CurPictureBM.Height)
                     CurDestG.DrawImage(CurDestBM, r)
 
+                    TempImage.Dispose()
                     TempImage = CurSrcBM.Clone
                     CurPictureBM = Nothing
                     CurDestG.Dispose()
