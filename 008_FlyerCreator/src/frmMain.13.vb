@@ -275,12 +275,12 @@ Partial Public Class frmMain
                                                 If ctrlShadeArray.Length > 0 Then
                                                     ctrlShadeArray(0).Left += e.X
                                                     ctrlShadeArray(0).Width -= e.X
-                                                    ctrlShadeArray(0).Height = e.Y
+                                                    ctrlShadeArray(0).Height -= e.X
                                                 End If
                                                 If ctrlBorderArray.Length > 0 Then
                                                     ctrlBorderArray(0).Left += e.X
-                                                    ctrlBorderArray(0).Width -= e.X + (2 * TrackImgOutline.Value)
-                                                    ctrlBorderArray(0).Height = e.Y + (2 * TrackImgOutline.Value)
+                                                    ctrlBorderArray(0).Width -= e.X
+                                                    ctrlBorderArray(0).Height -= e.X
                                                 Else
 
                                                 End If
@@ -395,6 +395,8 @@ Partial Public Class frmMain
                                 ' in the control's own coordinates. Because the control moves
                                 ' under the pointer, each event adds only the new displacement
                                 ' since the last move.
+                                Dim intOldLeft As Integer = ctrl.Left
+                                Dim intOldTop As Integer = ctrl.Top
                                 ctrl.Left += (e.X - iMouseDownX) 'Move image
                                 ctrl.Top += (e.Y - iMouseDownY)
                                 ' At least 20 pixels of the control stay on the page. Example: a
@@ -411,15 +413,15 @@ Partial Public Class frmMain
                                     ctrl.Left = -ctrl.Width + 20
                                 End If
 
-                                ' Companions move by the raw pointer offset, as computed before
+                                ' Companions move by the image's actual displacement, after
                                 ' the clamps above.
                                 If ctrlShadeArray.Length > 0 Then
-                                    ctrlShadeArray(0).Left += (e.X - iMouseDownX)
-                                    ctrlShadeArray(0).Top += (e.Y - iMouseDownY)
+                                    ctrlShadeArray(0).Left += (ctrl.Left - intOldLeft)
+                                    ctrlShadeArray(0).Top += (ctrl.Top - intOldTop)
                                 End If
                                 If ctrlBorderArray.Length > 0 Then
-                                    ctrlBorderArray(0).Left += (e.X - iMouseDownX)
-                                    ctrlBorderArray(0).Top += (e.Y - iMouseDownY)
+                                    ctrlBorderArray(0).Left += (ctrl.Left - intOldLeft)
+                                    ctrlBorderArray(0).Top += (ctrl.Top - intOldTop)
                                 End If
                             End If
 

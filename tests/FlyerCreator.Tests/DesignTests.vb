@@ -283,6 +283,13 @@ Public Class DesignTests
                                  Assert.Equal(New Size(100, 80), pb.Size)
                                  Assert.Equal(New Rectangle(pb.Left + 6, pb.Top + 6, 100, 80), Item(main, "pictureBox2_Shade").Bounds)
                                  Assert.Equal(New Rectangle(pb.Left - 4, pb.Top - 4, 108, 88), Item(main, "pictureBox2_Border").Bounds)
+                                 ' ... and a drag past the page's left edge, where the picture stops.
+                                 UI.Raise(main, "DynaMouse_Down", pb, New MouseEventArgs(MouseButtons.Left, 1, 50, 40, 0))
+                                 UI.Raise(main, "Dynamic_MouseMove", pb, New MouseEventArgs(MouseButtons.Left, 0, -2000, 40, 0))
+                                 UI.Raise(main, "DynaMouse_UP", pb, New MouseEventArgs(MouseButtons.Left, 1, -2000, 40, 0))
+                                 Assert.Equal(20 - pb.Width, pb.Left)
+                                 Assert.Equal(New Rectangle(pb.Left + 6, pb.Top + 6, 100, 80), Item(main, "pictureBox2_Shade").Bounds)
+                                 Assert.Equal(New Rectangle(pb.Left - 4, pb.Top - 4, 108, 88), Item(main, "pictureBox2_Border").Bounds)
 
                                  Dim upright As Bitmap = pb.Image
                                  Slide(main, main.TrackImgRotation, 45)
