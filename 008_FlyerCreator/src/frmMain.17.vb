@@ -163,6 +163,7 @@ Partial Public Class frmMain
         ' corners and implies the fourth, so the first three entries must stay in that order.
         ReDim Preserve tgt_corners(0 To 2)
         gr.DrawImage(newImage1, tgt_corners)
+        gr.Dispose()
 
         'this code is to Center the new picture as well as move the picture box to the correct location
         pic.Image = picScaledBorder
@@ -228,6 +229,7 @@ Partial Public Class frmMain
             End If
             g.FillRectangle(B, 0, 0, newImage.Width, newImage.Height)
             g.Save()
+            g.Dispose()
             g = Nothing
             PicScaledBorderOutline.Image = newImage
 
@@ -284,9 +286,12 @@ Partial Public Class frmMain
             gr = Graphics.FromImage(newImage2)
             ReDim Preserve tgt_corners(0 To 2)
             gr.DrawImage(Tight, tgt_corners)
+            gr.Dispose()
+            Tight.Dispose()
 
             'this code is to Center the new picture as well as move the picture box to the correct location
             PicScaledBorderOutline.Image = newImage2
+            newImage.Dispose()
 
             ' Resized to follow the rotated picture; 50x100 with width 5 gives 60x110.
             PicScaledBorderOutline.Width = pic.Width + (2 * txtImgOutlineWidth.Text)
@@ -327,6 +332,7 @@ Partial Public Class frmMain
 
             g.FillRectangle(B, 0, 0, newImage.Width, newImage.Height)
             g.Save()
+            g.Dispose()
             g = Nothing
             PicScaledBorderShade.Image = newImage
 
@@ -382,9 +388,12 @@ Partial Public Class frmMain
             gr = Graphics.FromImage(newImage2)
             ReDim Preserve tgt_corners(0 To 2)
             gr.DrawImage(Tight, tgt_corners)
+            gr.Dispose()
+            Tight.Dispose()
 
             'this code is to Center the new picture as Well as move the picture box to the correct location
             PicScaledBorderShade.Image = newImage2
+            newImage.Dispose()
 
             PicScaledBorderShade.Width = pic.Width
             PicScaledBorderShade.Height = pic.Height
@@ -392,6 +401,7 @@ Partial Public Class frmMain
         Cursor.Current = Cursors.Default
         Me.lblLoading.Visible = False
         Me.picProgressLoading.Visible = False
+        newImage1.Dispose()
         picScaledBorder = Nothing
     End Sub
 
