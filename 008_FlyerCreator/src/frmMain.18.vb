@@ -345,6 +345,7 @@ Partial Public Class frmMain
             Else
                 ctrl.BackColor = oldColor
             End If
+            ColorPicker.Dispose()
 
             ' Set even when the dialog was cancelled.
             ChangeOccurred = True ' used when closing form to see if user action required
@@ -462,6 +463,7 @@ Partial Public Class frmMain
                 If ExCtrl.Length > 0 Then  ' check for an existing border control
                     Dim CurCtrl As PictureBoxEx = ExCtrl(0)
                     PicPrintShotcut.Controls.Remove(CurCtrl)
+                    CurCtrl.Dispose()
                     PicPrintShotcut.Refresh()
                 End If
             End If
@@ -502,7 +504,11 @@ Partial Public Class frmMain
                     If IO.File.Exists(CurPicturebox.ImageLocation) Then
 
                         Dim fs As New IO.FileStream(CurPicturebox.ImageLocation, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
-                        Dim ImageFile As Bitmap = New Bitmap(fs)
+                        ' The pixels are copied, so the picture does not depend on the stream closed below.
+                        Dim ImageFile As Bitmap
+                        Using src As New Bitmap(fs)
+                            ImageFile = New Bitmap(src)
+                        End Using
                         Dim img As Image = ImageFile
                         fs.Close()
 
@@ -600,7 +606,11 @@ Partial Public Class frmMain
                     If IO.File.Exists(CurPicturebox.ImageLocation) Then
 
                         Dim fs As New IO.FileStream(CurPicturebox.ImageLocation, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
-                        Dim ImageFile As Bitmap = New Bitmap(fs)
+                        ' The pixels are copied, so the picture does not depend on the stream closed below.
+                        Dim ImageFile As Bitmap
+                        Using src As New Bitmap(fs)
+                            ImageFile = New Bitmap(src)
+                        End Using
                         Dim img As Image = ImageFile
                         fs.Close()
 
