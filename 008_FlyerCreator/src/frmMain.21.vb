@@ -59,7 +59,10 @@ Partial Public Class frmMain
                 File.Copy(OpenFileDialog1.FileName, FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(fnam).Name)
                 Dim MaskPath As String = FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(fnam).Name
                 Dim fs As New System.IO.FileStream(CurPicturebox.ImageLocation, FileMode.Open, FileAccess.Read, FileShare.Read)
-                Dim bm As New Bitmap(fs)
+                Dim bm As Bitmap
+                Using src As New Bitmap(fs)
+                    bm = New Bitmap(src)
+                End Using
                 Dim MaskImg As Image = bm
                 fs.Close()
 
@@ -106,19 +109,21 @@ Partial Public Class frmMain
             actualimage = New Bitmap(Actualimg)
             ' JPEG sources usually have no alpha channel, so the copy is converted to a 32bpp
             ' alpha format before SetPixel writes alpha values into it.
+            Dim firstCopy As Bitmap = actualimage
             actualimage = actualimage.Clone(New Rectangle(0, 0, actualimage.Width, actualimage.Height), Imaging.PixelFormat.Format32bppPArgb)
+            firstCopy.Dispose()
             fs = New System.IO.FileStream(MaskImagePath, FileMode.Open, FileAccess.Read, FileShare.Read)
             bm = New Bitmap(fs)
             img = bm
-            fs.Close()
 
             pixtwix.SetImage(img)
             ' The mask is stretched to the picture's exact size so GetPixel(i, j) on it stays in
             ' range over the same loop bounds.
             pixtwix.ResizePicture(actualimage.Width, actualimage.Height, TxResamplingFilter.txrfLanczos3)
             img = pixtwix.GetBitmap()
+            bm.Dispose()
+            fs.Close()
 
-            UserLayer = New Bitmap(img.Width, img.Height)
             UserLayer = CType(img, Bitmap)
             OutputImage = New Bitmap(actualimage.Width, actualimage.Height)
             g = Graphics.FromImage(OutputImage)
@@ -152,6 +157,7 @@ Partial Public Class frmMain
             g.DrawImage(actualimage, 0, 0, actualimage.Width, actualimage.Height)
             g.Save()
             CurPicturebox.Image = OutputImage
+            g.Dispose()
             g = Nothing
             img = Nothing
             actualimage = Nothing
