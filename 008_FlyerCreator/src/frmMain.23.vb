@@ -17,6 +17,12 @@ Partial Public Class frmMain
     ''' fill colour. It always returns True, even after an error has been shown.
     ''' </summary>
     Private Function ReDrawTextEffectsImage(ByVal imgName As String, ByVal ReDrawPic As PictureBoxEx)
+        Dim bmp As Bitmap = Nothing
+        Dim g As Graphics = Nothing
+        Dim sFont As Font = Nothing
+        Dim solidBrushText As SolidBrush = Nothing
+        Dim stringFormat As StringFormat = Nothing
+        Dim solidBrush As SolidBrush = Nothing
         Try
 
             ' Every brush and pen below is built with this alpha, so all layers draw opaque
@@ -25,9 +31,6 @@ Partial Public Class frmMain
             ReDrawPic.BackColor = Color.Transparent
             Dim sTxt As String
             Dim dWidth, dHeight As Double
-            Dim bmp As Bitmap
-            Dim g As Graphics
-            Dim sFont As Font
             Dim Style As Drawing.FontStyle
             ' A style name that matches none of these leaves Style at its default,
             ' FontStyle.Regular.
@@ -63,6 +66,8 @@ Partial Public Class frmMain
             Dim measuredSza As SizeF = g.MeasureString(sTxt, sFont)
             dWidth = measuredSza.Width
             dHeight = measuredSza.Height
+            g.Dispose()
+            bmp.Dispose()
             ' Flat text gets a bitmap of the measured size. Rotated text gets a square whose side
             ' is the measured width, so it can turn about the centre. For example, a 200 x 40
             ' measurement gives 200 x 40 flat and 200 x 200 rotated. A size that rounds to 0 makes
@@ -123,8 +128,8 @@ Partial Public Class frmMain
 
 
             ' This brush is for the offset copy drawn behind the main text, in the Tag(3) colour.
-            Dim solidBrushText As New SolidBrush(Color.FromArgb(iAlpha, ClrOut))
-            Dim stringFormat As New StringFormat(StringFormatFlags.NoClip)
+            solidBrushText = New SolidBrush(Color.FromArgb(iAlpha, ClrOut))
+            stringFormat = New StringFormat(StringFormatFlags.NoClip)
 
 
             ' Tag(0) = 1 builds the text as a GraphicsPath so it can be filled and outlined. Any
@@ -261,7 +266,7 @@ Partial Public Class frmMain
                 ' The path is filled with the Tag(11) colour and then outlined with a 1-pixel pen
                 ' in the Tag(1) colour. Drawing the outline second keeps the edge visible over the
                 ' fill.
-                Dim solidBrush As New SolidBrush(Color.FromArgb(iAlpha, ClrShadow))
+                solidBrush = New SolidBrush(Color.FromArgb(iAlpha, ClrShadow))
                 g.FillPath(solidBrush, gp)
                 Dim myPen As New Pen(Color.FromArgb(iAlpha, ClrFrom))
                 g.DrawPath(myPen, gp)
@@ -309,7 +314,7 @@ Partial Public Class frmMain
 
                 ' This brush is for the main text in the Tag(11) colour, drawn after any offset
                 ' copy so it stays on top.
-                Dim solidBrush As New SolidBrush(Color.FromArgb(iAlpha, ClrShadow))
+                solidBrush = New SolidBrush(Color.FromArgb(iAlpha, ClrShadow))
 
                 If ReDrawPic.Tag(5) <> 0 Then
 
@@ -399,6 +404,12 @@ Partial Public Class frmMain
             ' Any failure, such as a bad colour part or a zero-size bitmap, is shown here instead
             ' of being passed to the caller.
             MessageBox.Show(ex.Message, "Easy Flyer Creator EFC357", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If solidBrush IsNot Nothing Then solidBrush.Dispose()
+            If stringFormat IsNot Nothing Then stringFormat.Dispose()
+            If solidBrushText IsNot Nothing Then solidBrushText.Dispose()
+            If g IsNot Nothing Then g.Dispose()
+            If bmp IsNot Nothing Then bmp.Dispose()
+            If sFont IsNot Nothing Then sFont.Dispose()
         End Try
         Return True
     End Function
