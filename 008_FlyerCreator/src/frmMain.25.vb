@@ -68,6 +68,8 @@ Partial Public Class frmMain
             Dim hgt As Double
             wid = stringSize.Width
             hgt = stringSize.Height
+            gra.Dispose()
+            ImageText.Dispose()
             ' A rotated element gets a square bitmap whose side equals the measured width, so text
             ' turned about the centre keeps its length inside the bitmap. Unrotated text gets
             ' exactly its measured box. Empty text measures 0 wide, the Bitmap constructor throws,
@@ -161,7 +163,7 @@ Partial Public Class frmMain
                 ' Tag(9) already holds the size stored above. AddString takes the em size in
                 ' pixels here, hence DpiY / 72: with a zoom ratio of 1, a size of 18 at 96 dpi
                 ' gives 24.
-                Dim emSize As Single = gra.DpiY() * (ReDrawPic.Tag(9) * lPageZoomFactor / lPagePreviousZoomFactor) / 72
+                Dim emSize As Single = gra.DpiY() * ReDrawPic.Tag(9) / 72
 
                 If (ReDrawPic.Tag(2) > 0) And (ReDrawPic.Tag(5) = 0) Then
                     ' This is the shadow pass, drawn before the text so the text covers it. Tag(4)
