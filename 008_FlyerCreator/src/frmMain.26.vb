@@ -9,6 +9,8 @@ Partial Public Class frmMain
         If e.KeyCode = Keys.Enter Then
             ' Only values from 10 to 200 inclusive are applied. Out-of-range entries are clamped
             ' in the box and take effect on the next Enter.
+            Dim zoomValue As Double
+            If Not Double.TryParse(ToolStripCmbFlyerZoom.Text, zoomValue) Then Exit Sub
             If CDbl(ToolStripCmbFlyerZoom.Text) >= 10 And CDbl(ToolStripCmbFlyerZoom.Text) <= 200 Then
                 ' A zoom change leaves the DPI alone, so the old and current DPI are made equal
                 ' before rebuilding.
@@ -254,9 +256,13 @@ Partial Public Class frmMain
 
             Dim pluginsDoc As New Xml.XmlDocument()
             Dim xmlRead As New Xml.XmlTextReader(Application.StartupPath & "\Plugins.xml")
-            ' No external resources such as DTDs are fetched while the file is read.
-            xmlRead.XmlResolver = Nothing
-            pluginsDoc.Load(xmlRead)
+            Try
+                ' No external resources such as DTDs are fetched while the file is read.
+                xmlRead.XmlResolver = Nothing
+                pluginsDoc.Load(xmlRead)
+            Finally
+                xmlRead.Close()
+            End Try
             ' Each "Languages" element lists the plugin name in its children in a fixed order: 0
             ' English, 1 ES, 2 DE, 3 FR, 4 Arabic and every other code. Its next sibling holds the
             ' plugin's executable file name.
@@ -310,6 +316,7 @@ Partial Public Class frmMain
                 If Not plgIcon.Equals(IntPtr.Zero) Then
                     plgToolBarItem.Image = Bitmap.FromHicon(plgIcon)
                     plgAddNewItem.Image = Bitmap.FromHicon(plgIcon)
+                    DestroyIcon(plgIcon)
                 End If
             Next
             pluginsDoc = Nothing
@@ -366,8 +373,10 @@ Partial Public Class frmMain
                 ' standard output is its result.
                 ' Mono keeps the pointer grab of the click that got here: let go of it, so that the companion takes the mouse.
                 Capture = True : Capture = False
-                polOutput.WaitForExit()
+                Dim errRead As Threading.Tasks.Task(Of String) = Threading.Tasks.Task(Of String).Factory.StartNew(AddressOf procErrData.ReadToEnd)
                 sOuput = procOutData.ReadToEnd()
+                polOutput.WaitForExit()
+                errRead.Wait()
             End If
             polOutput.Close()
             polOutput.Dispose()

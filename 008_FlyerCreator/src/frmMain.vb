@@ -205,6 +205,7 @@ Partial Public Class frmMain
     ''' belongs to the caller and has to be freed with DestroyIcon, or each call leaks a GDI icon.
     ''' </summary>
     Public Declare Auto Function ExtractIcon Lib "shell32" (ByVal hInstance As IntPtr, ByVal lpszExeFileName As String, ByVal nIconIndex As Integer) As IntPtr
+    Public Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
     Private OrigPageWidth As Double
     Private OrigPageHeight As Double
     Private TempOrigPageWidth As Double

@@ -190,6 +190,9 @@ Public Class DesignTests
                                  Near(picture.Width * 49 / fit, Item(main, "pictureBox2").Width, 2)
                                  Assert.Equal(0.5, main.PicHorizentalRuler.ZoomFactor)
                                  Assert.Equal(main.PicPrintShotcut.Width, main.PicHorizentalRuler.Width)
+                                 ' Enter on the box's Auto Fit text changes nothing.
+                                 main.ToolStripCmbFlyerZoom.Text = "Auto Fit"
+                                 Assert.Empty(Watch(Sub() UI.Raise(main, "ToolStripCmbFlyerZoom_KeyDown", main.ToolStripCmbFlyerZoom, New KeyEventArgs(Keys.Enter))))
                                  main.ToolStripCmbFlyerZoom.Text = "25"
                                  Assert.Empty(Watch(Sub() UI.Raise(main, "ToolStripCmbFlyerZoom_KeyDown", main.ToolStripCmbFlyerZoom, New KeyEventArgs(Keys.Enter))))
                                  Assert.Equal(24, main.lPageZoomFactor)
