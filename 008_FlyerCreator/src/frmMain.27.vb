@@ -57,17 +57,17 @@ Partial Public Class frmMain
             If s.Length > 0 Then
                 Select Case CmbUpdatePageScale.Text
                     Case "Inch"
-                        s(0) = txtUpdatePageWidth.Text
-                        s(1) = txtUpdatePageHeight.Text
+                        s(0) = Val(txtUpdatePageWidth.Text)
+                        s(1) = Val(txtUpdatePageHeight.Text)
                     Case "CM"
-                        s(0) = CDbl(txtUpdatePageWidth.Text) / 2.54
-                        s(1) = CDbl(txtUpdatePageHeight.Text) / 2.54
+                        s(0) = Val(txtUpdatePageWidth.Text) / 2.54
+                        s(1) = Val(txtUpdatePageHeight.Text) / 2.54
                     Case "MM"
-                        s(0) = CDbl(txtUpdatePageWidth.Text) / 25.4
-                        s(1) = CDbl(txtUpdatePageHeight.Text) / 25.4
+                        s(0) = Val(txtUpdatePageWidth.Text) / 25.4
+                        s(1) = Val(txtUpdatePageHeight.Text) / 25.4
                     Case "Pixels"
-                        s(0) = CDbl(txtUpdatePageWidth.Text) / lDpi
-                        s(1) = CDbl(txtUpdatePageHeight.Text) / lDpi
+                        s(0) = Val(txtUpdatePageWidth.Text) / lDpi
+                        s(1) = Val(txtUpdatePageHeight.Text) / lDpi
                 End Select
             End If
 
@@ -121,17 +121,17 @@ Partial Public Class frmMain
             If s.Length > 0 Then
                 Select Case CmbUpdatePageScale.Text
                     Case "Inch"
-                        s(0) = txtUpdatePageWidth.Text
-                        s(1) = txtUpdatePageHeight.Text
+                        s(0) = Val(txtUpdatePageWidth.Text)
+                        s(1) = Val(txtUpdatePageHeight.Text)
                     Case "CM"
-                        s(0) = CDbl(txtUpdatePageWidth.Text) / 2.54
-                        s(1) = CDbl(txtUpdatePageHeight.Text) / 2.54
+                        s(0) = Val(txtUpdatePageWidth.Text) / 2.54
+                        s(1) = Val(txtUpdatePageHeight.Text) / 2.54
                     Case "MM"
-                        s(0) = CDbl(txtUpdatePageWidth.Text) / 25.4
-                        s(1) = CDbl(txtUpdatePageHeight.Text) / 25.4
+                        s(0) = Val(txtUpdatePageWidth.Text) / 25.4
+                        s(1) = Val(txtUpdatePageHeight.Text) / 25.4
                     Case "Pixels"
-                        s(0) = CDbl(txtUpdatePageWidth.Text) / lDpi
-                        s(1) = CDbl(txtUpdatePageHeight.Text) / lDpi
+                        s(0) = Val(txtUpdatePageWidth.Text) / lDpi
+                        s(1) = Val(txtUpdatePageHeight.Text) / lDpi
                 End Select
             End If
 

@@ -153,6 +153,10 @@ Public Class DesignTests
                                  main.txtUpdatePageHeight.Text = "4"
                                  Assert.Empty(Watch(Sub() UI.Raise(main, "txtUpdatePageHeight_Validated")))
                                  Near(5.0 / 4.0, main.PicPrintShotcut.Width / main.PicPrintShotcut.Height, 0.01)
+                                 ' A cleared box in centimetres is read as 0 when the user leaves it.
+                                 main.CmbUpdatePageScale.SelectedItem = "CM"
+                                 main.txtUpdatePageWidth.Text = ""
+                                 Assert.Empty(Watch(Sub() UI.Raise(main, "txtUpdatePageWidth_Validated")))
                                  Assert.Equal({"cp: Color"}, Watch(Sub() UI.Raise(main, "btnUpdateFlyerBGColor_Click", main.btnUpdateFlyerBGColor), color:=Color.Gold))
                                  Assert.Equal(Color.Gold.ToArgb(), main.PicPrintShotcut.BackColor.ToArgb())
 
