@@ -292,6 +292,7 @@ Partial Public Class frmMain
                                 intBoxH = Convert.ToInt32(Convert.ToDouble(intBoxW) / dblRatio)
                             End If
                         Else
+                            intDentX = (intEndX1) * (intOldW / intScreenW) / intScreenW
                             If intBoxH > intBoxW Then
                                 dblRatio = ctl.Height / ctl.Width
                                 intBoxH = intBoxH + intDentX
