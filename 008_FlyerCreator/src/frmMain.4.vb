@@ -204,6 +204,10 @@ Partial Public Class frmMain
                             End
                         End If
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message, "Easy Flyer Creator", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Finally
+                        If regKey1 IsNot Nothing Then regKey1.Close()
+                        If regKey2 IsNot Nothing Then regKey2.Close()
                     End Try
                 End If
             Else
@@ -220,7 +224,7 @@ Partial Public Class frmMain
             If Me.Size.Width > My.Computer.Screen.WorkingArea.Size.Width Or Me.Size.Height > My.Computer.Screen.WorkingArea.Size.Height Then
                 mnuMaximize_Click(sender, e)
             End If
-            lblAppVersion.Text = "V" & My.Application.Info.Version.Major & "." & My.Application.Info.Version.MajorRevision
+            lblAppVersion.Text = "V" & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor
 
             currentGroup = grpLayout.Name
             grpLayout.Visible = True
