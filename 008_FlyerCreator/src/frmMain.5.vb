@@ -77,8 +77,8 @@ Partial Public Class frmMain
         lblCount = 0
         picCount = 0
         Dim strSelectedFlyer As String
-        ' A non-empty strCommand replaces the list selection for one load and is cleared after a
-        ' successful load. Otherwise a template must be selected.
+        ' A non-empty strCommand replaces the list selection for one load and is cleared after the
+        ' load, whether it succeeds or fails. Otherwise a template must be selected.
         If strCommand.Length > 0 Then
           strSelectedFlyer = strCommand
           strSelectedFlyerName = Path.GetFileNameWithoutExtension(strSelectedFlyer)
@@ -92,6 +92,7 @@ Partial Public Class frmMain
         Dim config As System.Configuration.Configuration = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.PerUserRoamingAndLocal)
         Dim key As Microsoft.Win32.RegistryKey = Registry.CurrentUser.CreateSubKey("Sys")
         key.SetValue("UserConfig", config.FilePath)
+        key.Close()
         ' FillListView refills the list on the way back to grpLayout.
         lvTemplatesNew.Items.Clear()
         lvTemplatesNew.Items.ImageListView.ClearThumbnailCache()
@@ -116,6 +117,7 @@ Partial Public Class frmMain
         End Try
         ' currentGroup is already grpData, so the call below returns to grpLayout.
         If LoadFlyer(strSelectedFlyer) = False Then
+          strCommand = ""
           btnNext.Enabled = True
           btnBack.Enabled = True
           lblLoading.Visible = False

@@ -129,6 +129,20 @@ Public Class DesignTests
                    Finally
                        Watch(Sub() UI.Raise(main, "btnBack_Click"))
                    End Try
+
+                   ' One that does not load leaves the next Next to the template chosen in the list.
+                   GetType(frmMain).GetField("strCommand", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(main, Path.Combine(program.Home, "Missing.fly"))
+                   Assert.NotEmpty(Watch(Sub() GetType(frmMain).GetMethod("ShowGroup", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {"grpLayout", True, Nothing, Nothing})))
+                   main.lstTemplateCategory.SelectedIndex = 0
+                   For i As Integer = 0 To main.lvTemplatesNew.Items.Count - 1
+                       main.lvTemplatesNew.Items(i).Selected = main.lvTemplatesNew.Items(i).Text = "Sale Flyer.fly"
+                   Next
+                   Try
+                       Assert.Empty(Watch(Sub() UI.Raise(main, "btnNext_Click")))
+                       Assert.Equal({"Big Sale", "Picture"}, main.cboControls.Items.Cast(Of String))
+                   Finally
+                       If main.grpData.Visible Then Watch(Sub() UI.Raise(main, "btnBack_Click"))
+                   End Try
                End Sub)
     End Sub
 
