@@ -182,14 +182,14 @@ Partial Public Class frmMain
 
                 ' Scale into an 800-pixel box while keeping the aspect ratio. Example: 1600x1200
                 ' gives Ratio 1.333 and 800x600; 1200x1600 recomputes Ratio as 1.333 and gives
-                ' 600x800. A square image over 800 matches neither branch and keeps its size.
+                ' 600x800. A square image over 800 takes the second branch and gives 800x800.
                 If ImageWidth > 800 Or ImageHeight > 800 Then
 
                     If ImageHeight > ImageWidth Then
                         Ratio = TempStoreImage.Height / TempStoreImage.Width
                         ImageHeight = 800
                         ImageWidth = CInt(800 / Ratio)
-                    ElseIf ImageHeight < ImageWidth Then
+                    Else
                         ImageWidth = 800
                         ImageHeight = CInt(800 / Ratio)
                     End If
