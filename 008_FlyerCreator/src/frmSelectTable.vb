@@ -1,9 +1,10 @@
 Public Class frmSelectTable
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        If Me.GrdSelectTable.CurrentRow Is Nothing OrElse Me.GrdSelectTable.CurrentRow.IsNewRow Then Exit Sub
         Me.DialogResult = Windows.Forms.DialogResult.OK
         ' Contacts folders take the name from the first column, other sources from the third. A
-        ' current row with a non-null cell is assumed.
+        ' current row that is not the new-row placeholder is required.
         If strDataSourceType <> "OutlookContacts" Then
             strDataTableName = Me.GrdSelectTable.CurrentRow.Cells(2).Value.ToString
         Else
