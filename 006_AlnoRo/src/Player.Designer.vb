@@ -32,7 +32,7 @@ Partial Class Player
         Me.btnSend = New System.Windows.Forms.Button
         Me.GrapBtn = New System.Windows.Forms.Button
         Me.ForwardBtn = New System.Windows.Forms.Button
-        Me.OpenBtn = New System.Windows.Forms.Button
+        Me.RewindBtn = New System.Windows.Forms.Button
         Me.StopBtn = New System.Windows.Forms.Button
         Me.PlayBtn = New System.Windows.Forms.Button
         CType(Me.VolumeBar, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -158,18 +158,18 @@ Partial Class Player
         Me.ForwardBtn.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.ForwardBtn.UseVisualStyleBackColor = True
         '
-        'OpenBtn
+        'RewindBtn
         '
-        Me.OpenBtn.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.OpenBtn.Image = Global.AlnoRo.My.Resources.Resources.player_rew_32
-        Me.OpenBtn.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.OpenBtn.Location = New System.Drawing.Point(3, 388)
-        Me.OpenBtn.Name = "OpenBtn"
-        Me.OpenBtn.Size = New System.Drawing.Size(82, 47)
-        Me.OpenBtn.TabIndex = 1
-        Me.OpenBtn.Text = "Rewind"
-        Me.OpenBtn.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.OpenBtn.UseVisualStyleBackColor = True
+        Me.RewindBtn.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.RewindBtn.Image = Global.AlnoRo.My.Resources.Resources.player_rew_32
+        Me.RewindBtn.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.RewindBtn.Location = New System.Drawing.Point(3, 388)
+        Me.RewindBtn.Name = "RewindBtn"
+        Me.RewindBtn.Size = New System.Drawing.Size(82, 47)
+        Me.RewindBtn.TabIndex = 1
+        Me.RewindBtn.Text = "Rewind"
+        Me.RewindBtn.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.RewindBtn.UseVisualStyleBackColor = True
         '
         'StopBtn
         '
@@ -209,7 +209,7 @@ Partial Class Player
         Me.Controls.Add(Me.PlayBar)
         Me.Controls.Add(Me.BalanceBar)
         Me.Controls.Add(Me.VolumeBar)
-        Me.Controls.Add(Me.OpenBtn)
+        Me.Controls.Add(Me.RewindBtn)
         Me.Controls.Add(Me.StopBtn)
         Me.Controls.Add(Me.PlayBtn)
         Me.Controls.Add(Me.PlayerControl)
@@ -232,7 +232,7 @@ Partial Class Player
     Friend WithEvents PlayerControl As AxWMPLib.AxWindowsMediaPlayer
     Friend WithEvents PlayBtn As System.Windows.Forms.Button
     Friend WithEvents StopBtn As System.Windows.Forms.Button
-    Friend WithEvents OpenBtn As System.Windows.Forms.Button
+    Friend WithEvents RewindBtn As System.Windows.Forms.Button
     Friend WithEvents VolumeBar As System.Windows.Forms.TrackBar
     Friend WithEvents BalanceBar As System.Windows.Forms.TrackBar
     Friend WithEvents PlayBar As System.Windows.Forms.HScrollBar

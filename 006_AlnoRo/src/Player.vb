@@ -113,7 +113,7 @@ Public Class Player
                         GrapBtn.Text = dr.Item("GrapBtn")
                     End If
                     If dr.Item("OpenBtn") IsNot DBNull.Value Then
-                        OpenBtn.Text = dr.Item("OpenBtn")
+                        RewindBtn.Text = dr.Item("OpenBtn")
                     End If
                     If dr.Item("btnSend") IsNot DBNull.Value Then
                         btnSend.Text = dr.Item("btnSend")
@@ -166,7 +166,7 @@ Public Class Player
             btnSend.Enabled = False
             ForwardBtn.Enabled = True
             PlayBar.Enabled = True
-            OpenBtn.Enabled = True
+            RewindBtn.Enabled = True
 
             PlayBtn.Image = My.Resources.player_pause_32
             PlayBtn.Text = strPuaseCaption
@@ -185,7 +185,7 @@ Public Class Player
         End If
         ' Rewind and Forward stay disabled while paused. PlaySong turns them back on.
         ForwardBtn.Enabled = False
-        OpenBtn.Enabled = False
+        RewindBtn.Enabled = False
 
         PlayBtn.Image = My.Resources.player_play_32
         PlayBtn.Text = strPlayCaption
@@ -203,10 +203,10 @@ Public Class Player
         ' Capture is only possible after a later pause.
         GrapBtn.Enabled = False
         ForwardBtn.Enabled = False
-        OpenBtn.Enabled = False
+        RewindBtn.Enabled = False
         GC.Collect()
     End Sub
-    Private Sub OpenBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenBtn.Click
+    Private Sub RewindBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RewindBtn.Click
         ' Each click flips blnIsRewind, so a second Rewind click turns off the reload that
         ' PlayStateChange performs on stop.
         If blnIsRewind = True Then
@@ -706,7 +706,7 @@ Public Class Player
 
         PlayBtn.Enabled = enable
         ForwardBtn.Enabled = enable
-        OpenBtn.Enabled = enable
+        RewindBtn.Enabled = enable
         StopBtn.Enabled = enable
         PlayBar.Enabled = enable
 

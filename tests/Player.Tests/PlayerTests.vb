@@ -26,7 +26,7 @@ Public Class PlayerTests
         Assert.Equal(WMPPlayState.wmppsPaused, Player.playState)
         Assert.True(Item(Of Button)("GrapBtn").Enabled)
         Assert.False(Item(Of Button)("ForwardBtn").Enabled)
-        Assert.False(Item(Of Button)("OpenBtn").Enabled)
+        Assert.False(Item(Of Button)("RewindBtn").Enabled)
 
         Press("PlayBtn_Click")
         Assert.False(Item(Of Button)("GrapBtn").Enabled)
@@ -65,7 +65,7 @@ Public Class PlayerTests
         Open()
         Dim rewinding As FieldInfo = GetType(AlnoRo.Player).GetField("blnIsRewind", Hidden)
         ' Rewind while the player scans back, until it stops at the start: the clip plays again.
-        Press("OpenBtn_Click")
+        Press("RewindBtn_Click")
         Player.Ctlcontrols.fastReverse()
         Dim until As Date = Now.AddSeconds(5)
         Do While (rewinding.GetValue(form) Or Player.playState <> WMPPlayState.wmppsPlaying) And Now < until
@@ -76,7 +76,7 @@ Public Class PlayerTests
         Assert.InRange(Player.Ctlcontrols.currentPosition, 0, 0.5)
 
         ' Rewind, then a seek to 90 % so that the clip soon runs out: it stays stopped.
-        Press("OpenBtn_Click")
+        Press("RewindBtn_Click")
         Item(Of HScrollBar)("PlayBar").Value = 90
         Press("PlayBar_Scroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 90))
         until = Now.AddSeconds(5)
@@ -88,7 +88,7 @@ Public Class PlayerTests
 
         ' Rewind, then Stop: the clip stays stopped.
         Press("PlayBtn_Click")
-        Press("OpenBtn_Click")
+        Press("RewindBtn_Click")
         Press("StopBtn_Click")
         Assert.Equal(WMPPlayState.wmppsStopped, Player.playState)
     End Sub
