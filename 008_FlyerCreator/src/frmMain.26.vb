@@ -11,14 +11,14 @@ Partial Public Class frmMain
             ' in the box and take effect on the next Enter.
             Dim zoomValue As Double
             If Not Double.TryParse(ToolStripCmbFlyerZoom.Text, zoomValue) Then Exit Sub
-            If CDbl(ToolStripCmbFlyerZoom.Text) >= 10 And CDbl(ToolStripCmbFlyerZoom.Text) <= 200 Then
+            If zoomValue >= 10 And zoomValue <= 200 Then
                 ' A zoom change leaves the DPI alone, so the old and current DPI are made equal
                 ' before rebuilding.
                 lOldDpi = lDpi
                 UpdateTemplateWithNewSettings()
-            ElseIf CDbl(ToolStripCmbFlyerZoom.Text) < 10 Then
+            ElseIf zoomValue < 10 Then
                 ToolStripCmbFlyerZoom.Text = CStr(10)
-            ElseIf CDbl(ToolStripCmbFlyerZoom.Text) > 200 Then
+            ElseIf zoomValue > 200 Then
                 ToolStripCmbFlyerZoom.Text = CStr(200)
             End If
         End If
@@ -373,7 +373,7 @@ Partial Public Class frmMain
                 ' standard output is its result.
                 ' Mono keeps the pointer grab of the click that got here: let go of it, so that the companion takes the mouse.
                 Capture = True : Capture = False
-                Dim errRead As Threading.Tasks.Task(Of String) = Threading.Tasks.Task(Of String).Factory.StartNew(AddressOf procErrData.ReadToEnd)
+                Dim errRead As Threading.Tasks.Task(Of String) = procErrData.ReadToEndAsync()
                 sOuput = procOutData.ReadToEnd()
                 polOutput.WaitForExit()
                 errRead.Wait()
