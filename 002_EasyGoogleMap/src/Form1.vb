@@ -202,27 +202,21 @@ Public Class Form1
 
     Private Sub CaptureImage(ByVal strMapFileName As String)
 
-        Try
+        Dim rctRectangle As Rectangle = webBrowser1.ClientRectangle
 
-            Dim rctRectangle As Rectangle = webBrowser1.ClientRectangle
-
-            Using bmpCapture As New Bitmap(webBrowser1.ClientRectangle.Width, webBrowser1.ClientRectangle.Height)
-                ' This sets only the DPI stored in the JPEG; the pixel size stays the browser's client
-                ' size.
-                bmpCapture.SetResolution(CSng(intDPI), CSng(intDPI))
-                Using grpPictureGraphics As Graphics = Graphics.FromImage(bmpCapture)
-                    ' Whatever is drawn on screen over the browser at this moment, including other
-                    ' windows, ends up in the image.
-                    grpPictureGraphics.CopyFromScreen(webBrowser1.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(webBrowser1.Width, webBrowser1.Height))
-                End Using
-
-                ' The target folder must already exist; any failure is passed on to the caller.
-                bmpCapture.Save(Environment.GetEnvironmentVariable("SystemDrive") & Environment.GetEnvironmentVariable("HOMEPATH") & "/Easy Flyer Creator/CurrentFlyer/" + strMapFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        Using bmpCapture As New Bitmap(webBrowser1.ClientRectangle.Width, webBrowser1.ClientRectangle.Height)
+            ' This sets only the DPI stored in the JPEG; the pixel size stays the browser's client
+            ' size.
+            bmpCapture.SetResolution(CSng(intDPI), CSng(intDPI))
+            Using grpPictureGraphics As Graphics = Graphics.FromImage(bmpCapture)
+                ' Whatever is drawn on screen over the browser at this moment, including other
+                ' windows, ends up in the image.
+                grpPictureGraphics.CopyFromScreen(webBrowser1.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(webBrowser1.Width, webBrowser1.Height))
             End Using
 
-        Catch ex As Exception
-            Throw
-        End Try
+            ' The target folder must already exist; any failure is passed on to the caller.
+            bmpCapture.Save(Environment.GetEnvironmentVariable("SystemDrive") & Environment.GetEnvironmentVariable("HOMEPATH") & "/Easy Flyer Creator/CurrentFlyer/" + strMapFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
 
     End Sub
 

@@ -19,13 +19,9 @@ Public Class TemplateDataSet
     End Sub
 
     Public Sub ReadXml(ByVal xmlFile As String)
-        Try
-            Dim ds As New DataSet()
-            ds.ReadXml(xmlFile)
-            Fill(ds)
-        Catch ex As XmlException
-            Throw
-        End Try
+        Dim ds As New DataSet()
+        ds.ReadXml(xmlFile)
+        Fill(ds)
 
     End Sub
 
