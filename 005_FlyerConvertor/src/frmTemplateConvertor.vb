@@ -122,7 +122,9 @@ Public Class frmTemplateConvertor
                         picProgressLoading.Visible = False
                     End If
                 Else
+                    strFileList.Clear()
                     ProcessDirectory(txtSourceTemplate.Text)
+                    Dim AllConverted As Boolean = True
                     ' The loop stops at the first template that fails to load. A save failure does
                     ' not stop it.
                     For Each strFileName In strFileList
@@ -131,8 +133,11 @@ Public Class frmTemplateConvertor
                         If FunLoadOldTemplate(strFileName) Then
                             If funSaveFlyer() Then
                             Else
+                                AllConverted = False
                             End If
                         Else
+                            AllConverted = False
+                            lblNewTemplatePath.Text = "Template Has Failed to convert.... " & vbNewLine & strFileName
                             Me.Cursor = Cursors.Default
                             lblLoading.Visible = False
                             picProgressLoading.Visible = False
@@ -142,8 +147,13 @@ Public Class frmTemplateConvertor
                     Me.Cursor = Cursors.Default
                     lblLoading.Visible = False
                     picProgressLoading.Visible = False
-                    ' Visibility of this label is left as funSaveFlyer last set it.
-                    lblNewTemplatePath.Text = "Template Has converted Successfully.... " & vbNewLine & Application.StartupPath & "\Easy Flyer Creator\NewFlyer\"
+                    ' Visibility of this label is left as funSaveFlyer last set it. After a failure it keeps
+                    ' the failure text, in red.
+                    If AllConverted Then
+                        lblNewTemplatePath.Text = "Template Has converted Successfully.... " & vbNewLine & Application.StartupPath & "\Easy Flyer Creator\NewFlyer\"
+                    Else
+                        lblNewTemplatePath.ForeColor = Drawing.Color.Red
+                    End If
 
                 End If
 

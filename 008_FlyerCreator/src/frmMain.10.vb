@@ -181,7 +181,7 @@ Partial Public Class frmMain
         If PicPrintShotcut.Width < pnlInnerEnterData.Width Then
 
             PicPrintShotcut.Left = (pnlInnerEnterData.Width / 2) - (PicPrintShotcut.Width / 2)
-            PicPrintShotcut.Top = (pnlInnerEnterData.Height / 2) - (PicPrintShotcut.Height / 2)
+            PicPrintShotcut.Top = Math.Max(0, (pnlInnerEnterData.Height / 2) - (PicPrintShotcut.Height / 2))
 
         Else
 
@@ -531,7 +531,10 @@ Partial Public Class frmMain
                                 newPicbox.ImageLocation = Application.StartupPath & "\Blank.jpg"
 
                                 Dim bmpstreamTemp As New FileStream(Application.StartupPath & "\Blank.jpg", FileMode.Open)
-                                Dim bmp As New Bitmap(bmpstreamTemp)
+                                Dim bmp As Bitmap
+                                Using src As New Bitmap(bmpstreamTemp)
+                                    bmp = New Bitmap(src)
+                                End Using
                                 bmpstreamTemp.Close()
                                 newPicbox.Image = bmp
 
@@ -558,7 +561,10 @@ Partial Public Class frmMain
                                 ' FileShare.Read lets other readers open the image while it is
                                 ' loaded.
                                 Dim bmpstream As New FileStream(ObjImagePath, FileMode.Open, FileAccess.Read, FileShare.Read)
-                                Dim bmp As New Bitmap(bmpstream)
+                                Dim bmp As Bitmap
+                                Using src As New Bitmap(bmpstream)
+                                    bmp = New Bitmap(src)
+                                End Using
                                 newPicbox.Image = bmp
                                 bmpstream.Close()
 

@@ -494,7 +494,9 @@ Partial Public Class frmMain
                 strSelectedImage = Me.FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(TmpImgFileStr).Name
                 fs = New FileStream(strSelectedImage, FileMode.Open, FileAccess.Read, FileShare.Read)
 
-                bm = New Bitmap(fs)
+                Using src As New Bitmap(fs)
+                    bm = New Bitmap(src)
+                End Using
 
                 img = bm
                 fs.Close()
@@ -510,7 +512,9 @@ Partial Public Class frmMain
 
                 fs1 = New FileStream(strSelectedImage, FileMode.Open, FileAccess.Read, FileShare.Read)
 
-                bm1 = New Bitmap(fs1)
+                Using src As New Bitmap(fs1)
+                    bm1 = New Bitmap(src)
+                End Using
                 img = bm1
                 fs1.Close()
                 ' Bitmap pixels are treated as 300 dpi, then scaled by the zoom percent and the

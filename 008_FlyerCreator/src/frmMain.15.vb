@@ -348,7 +348,7 @@ Partial Public Class frmMain
                                         Sender2.Height = Sender2.Height - 20
                                         Sender2.Width = Sender2.Height * Percent2
                                         oTop = oTop - 20
-                                        oLeft = oLeft - 20
+                                        oLeft = Sender2.Width
                                         'Shade Effect
                                         If ctrlShade.Length > 0 Then
                                             ctrlShade(0).Height = ctrlShade(0).Height - 20
@@ -364,7 +364,7 @@ Partial Public Class frmMain
                                         Sender2.Width = Sender2.Width - 20
                                         Sender2.Height = Sender2.Width * Percent
                                         oLeft = oLeft - 20
-                                        oTop = oTop - 20
+                                        oTop = Sender2.Height
                                         'Shade Effect
                                         If ctrlShade.Length > 0 Then
                                             ctrlShade(0).Width = ctrlShade(0).Width - 20
@@ -471,7 +471,11 @@ Partial Public Class frmMain
                     If File.Exists(pPath) Then
                         Application.DoEvents()
                         GC.Collect()
-                        My.Computer.FileSystem.DeleteFile(pPath)
+                        ' A file still in use is left behind; the item is removed all the same.
+                        Try
+                            My.Computer.FileSystem.DeleteFile(pPath)
+                        Catch ex As IOException
+                        End Try
                     End If
                 End If
                 ' The shade and border are found by name suffix and removed along with their item.

@@ -328,7 +328,7 @@ Partial Class frmMain
                     End If
                     ' The same corner codes as for images: 1 top left, 2 bottom left, 3 top right,
                     ' 4 bottom right.
-                    If Not CType(arr(2), Integer) = 0 Then
+                    If Not Val(arr(2)) = 0 Then
                         If arr(4) = 1 Then
                             rdoTextTopLeft.Checked = True
                         ElseIf arr(4) = 2 Then
@@ -408,23 +408,23 @@ Partial Class frmMain
                 End If
             End If
         Catch ex As Exception
+            bTextValuesLoading = False
             MessageBox.Show(ex.Message, "Easy Flyer Creator EFC302", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     ''' <summary>
-    ''' Draws ImageBack and then ImageFore, both unscaled at 0,0, onto ImageFore itself, so the
-    ''' caller's ImageFore is changed and returned rather than copied. Returns Nothing if drawing
-    ''' fails.
+    ''' Draws ImageBack and then ImageFore, both unscaled at 0,0, onto a copy of ImageBack, which
+    ''' is returned; neither image is changed. Returns Nothing if drawing fails.
     ''' </summary>
     Private Function MergeImages(ByVal ImageBack As Image, ByVal ImageFore As Image) As Image
         Try
             Dim gA As Graphics = Nothing
             Dim bmpA As Image = ImageBack
             Dim bmpB As Image = ImageFore
-            ' The destination is the foreground object, so ImageFore is drawn onto itself after
-            ' the background, keeping its own pixels on top.
-            Dim bmpDestination As Image = bmpB
+            ' The destination is a copy of the background, so ImageFore is drawn after it and keeps
+            ' its own pixels on top.
+            Dim bmpDestination As Image = CType(bmpA.Clone(), Image)
             gA = Graphics.FromImage(bmpDestination)
             gA.DrawImageUnscaled(bmpA, 0, 0)
             gA.DrawImageUnscaled(bmpB, 0, 0)
@@ -458,13 +458,19 @@ Partial Class frmMain
             ''Open the frame image from the file system
             If Not File.Exists(arr(5)) Then
                 stream = New FileStream(CurPicturebox.ImageLocation, FileMode.Open)
-                Dim bmp As Bitmap = New Bitmap(stream)
+                Dim bmp As Bitmap
+                Using src As New Bitmap(stream)
+                    bmp = New Bitmap(src)
+                End Using
                 FrameImage = bmp
                 stream.Close()
             Else
                 ' FileShare.Read lets other readers open the frame file while it is being loaded.
                 stream = New FileStream(CType(arr(5), String), FileMode.Open, FileAccess.Read, FileShare.Read)
-                Dim bmp As Bitmap = New Bitmap(stream)
+                Dim bmp As Bitmap
+                Using src As New Bitmap(stream)
+                    bmp = New Bitmap(src)
+                End Using
                 NewImageDirector = bmp
                 stream.Close()
                 g.DrawImage(NewImageDirector, r)

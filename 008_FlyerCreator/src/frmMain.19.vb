@@ -57,11 +57,13 @@ Partial Public Class frmMain
             End If
             ' Effects are reapplied to a fresh copy read from ImageLocation, not to the image
             ' already on screen.
-            If CurPicturebox.ImageLocation IsNot Nothing AndAlso System.IO.File.Exists(CurPicturebox.ImageLocation) Then
+            If CurPicturebox IsNot Nothing AndAlso CurPicturebox.ImageLocation IsNot Nothing AndAlso System.IO.File.Exists(CurPicturebox.ImageLocation) Then
                 Dim ms As IO.FileStream = New IO.FileStream(CurPicturebox.ImageLocation, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                 Dim iCurimage As Bitmap
                 Dim currentImag As Image
-                iCurimage = New Bitmap(ms)
+                Using src As New Bitmap(ms)
+                    iCurimage = New Bitmap(src)
+                End Using
                 currentImag = iCurimage
                 ms.Close()
                 If currentImag IsNot Nothing Then
@@ -425,9 +427,11 @@ Partial Public Class frmMain
         CopyedControl = CurrentSelectedControl
         ' Tag slots 0 to 14 are copied into a snapshot, so edits made to the source after Copy do
         ' not change what is pasted.
-        For i As Integer = 0 To 14
-            CopyCtrlArr(i) = CurrentSelectedControl.Tag(i)
-        Next
+        If CurrentSelectedControl IsNot Nothing Then
+            For i As Integer = 0 To 14
+                CopyCtrlArr(i) = CurrentSelectedControl.Tag(i)
+            Next
+        End If
 
         CopyCount = 1
         If CopyedControl Is Nothing Then
@@ -442,17 +446,18 @@ Partial Public Class frmMain
             Try
                 Dim ExtPictureBox As New PictureBoxEx
                 ExtPictureBox = CopyedControl
+                ' Each paste takes its own array from the snapshot, and slot 12 gets a numbered
+                ' name, e.g. "logo_Copy1" and then "logo_Copy2" on later pastes. The source keeps its Tag.
+                Dim PasteArr(15) As String
                 For i As Integer = 0 To 14
-                    ' The source Tag is restored from the snapshot before slot 12 gets a numbered
-                    ' name, e.g. "logo_Copy1" and then "logo_Copy2" on later pastes.
-                    CopyedControl.Tag(i) = CopyCtrlArr(i)
+                    PasteArr(i) = CopyCtrlArr(i)
                 Next
-                CopyedControl.Tag(12) = ExtPictureBox.Tag(12) & "_Copy" & CopyCount
+                PasteArr(12) = CopyCtrlArr(12) & "_Copy" & CopyCount
                 ' Controls whose names start with "l" are treated as labels and are rebuilt from
                 ' the snapshot without a file copy.
                 If ExtPictureBox.Name.StartsWith("l") Then
                     bPasted = True
-                    CreateTextControl_New("label" & lblCount, iMouseDownX, iMouseDownY, ExtPictureBox.Width, ExtPictureBox.Height, Color.Transparent.Name, "", 0, "1", True, True, CopyCtrlArr)
+                    CreateTextControl_New("label" & lblCount, iMouseDownX, iMouseDownY, ExtPictureBox.Width, ExtPictureBox.Height, Color.Transparent.Name, "", 0, "1", True, True, PasteArr)
                     lblCount += 1
                     bPasted = False
                     cboControls.SelectedIndex = cboControls.Items.Count - 1
@@ -473,7 +478,7 @@ Partial Public Class frmMain
                         ' the same copy number.
                         Exit Sub
                     End If
-                    CreateTextControl_New("pictureBox" & picCount, iMouseDownX, iMouseDownY, ExtPictureBox.Width, ExtPictureBox.Height, Color.Transparent.Name, str, 0, 1, True, True, CopyCtrlArr)
+                    CreateTextControl_New("pictureBox" & picCount, iMouseDownX, iMouseDownY, ExtPictureBox.Width, ExtPictureBox.Height, Color.Transparent.Name, str, 0, 1, True, True, PasteArr)
                     picCount += 1
                     ' The new picture was named with picCount before the increment, hence the "-
                     ' 1".
@@ -482,13 +487,15 @@ Partial Public Class frmMain
                         Dim extRct As PictureBoxEx = cntrl(0)
                         CurPicturebox = extRct
                         For i As Integer = 0 To 14
-                            extRct.Tag(i) = ExtPictureBox.Tag(i)
+                            extRct.Tag(i) = PasteArr(i)
                         Next
 
                         Dim ms As IO.FileStream = New IO.FileStream(str, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                         Dim iCurimage As Bitmap
                         Dim currentImag As Image
-                        iCurimage = New Bitmap(ms)
+                        Using src As New Bitmap(ms)
+                            iCurimage = New Bitmap(src)
+                        End Using
                         currentImag = iCurimage
                         ms.Close()
                         If System.IO.File.Exists(str) Then
@@ -502,7 +509,7 @@ Partial Public Class frmMain
                     cntrl = Nothing
                     cboControls.SelectedIndex = cboControls.Items.Count - 1
                     ' Outline and shadow are rebuilt for the pasted picture after its Tag is
-                    ' filled from the source.
+                    ' filled from the snapshot.
                     SetImgOutline()
                     SetImgShadow()
                 End If

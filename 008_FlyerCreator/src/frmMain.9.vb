@@ -575,8 +575,11 @@ Partial Public Class frmMain
                         If bStarted = True Then
                             rStream = myProcess.StandardOutput
                             rError = myProcess.StandardError
-                            myProcess.WaitForExit()
+                            ' Both pipes are drained before the wait, so a converter that writes a lot cannot block on them.
+                            Dim errRead As Threading.Tasks.Task(Of String) = rError.ReadToEndAsync()
                             strResults = rStream.ReadToEnd
+                            myProcess.WaitForExit()
+                            errRead.Wait()
                         End If
                         myProcess.Close()
                         myProcess.Dispose()

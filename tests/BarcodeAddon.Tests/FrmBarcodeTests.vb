@@ -144,6 +144,11 @@ Public Class FrmBarcodeTests
         Ctl(f, "txtTitle").Text = ""
         Assert.Equal({"Title must not be empty."}, Messages(Sub() Handle(f, "btnPreview_Click")))
         Assert.Null(Ctl(f, "picResult").Image)
+        ' A text longer than a version 7 code holds can't be previewed, and says so.
+        Ctl(f, "OptQRCodes").Checked = True
+        Ctl(f, "txtText").Text = New String("x"c, 200)
+        Assert.Single(Messages(Sub() Handle(f, "btnPreview_Click")))
+        Assert.Null(Ctl(f, "picResult").Image)
     End Sub
 
     <Fact>

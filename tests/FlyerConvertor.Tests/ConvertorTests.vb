@@ -50,8 +50,8 @@ Public Class ConvertorTests
     End Function
 
     ' What the user does: pick File or Directory, Browse (which fills the text box and TemplateFilesName), Convert.
-    Private Function ConvertInForm(source As String, folderMode As Boolean) As frmTemplateConvertor
-        Dim form As New frmTemplateConvertor
+    Private Function ConvertInForm(source As String, folderMode As Boolean, Optional form As frmTemplateConvertor = Nothing) As frmTemplateConvertor
+        If form Is Nothing Then form = New frmTemplateConvertor
         CType(form.Controls.Find(If(folderMode, "optDirectory", "optFile"), True)(0), RadioButton).Checked = True
         form.Controls.Find("txtSourceTemplate", True)(0).Text = source
         If Not folderMode Then form.TemplateFilesName = Path.GetFileName(source)
@@ -98,6 +98,17 @@ Public Class ConvertorTests
         ConvertInForm(Work, True)
         AssertConverted(Path.Combine(NewFlyer, "a.fly"), {"lbl1"}, {})
         AssertConverted(Path.Combine(NewFlyer, "b.fly"), {}, {"pic1"})
+    End Sub
+
+    <Fact>
+    Public Sub ASecondFolderRunConvertsOnlyItsOwnFilesAndReportsOneThatFails()
+        Dim form = ConvertInForm(Path.GetDirectoryName(MakeFly(Path.Combine("one", "a.fly"), {"lbl1"})), True)
+        File.Delete(Path.Combine(NewFlyer, "a.fly"))
+        MakeFly(Path.Combine("two", "b.fly"), {"lbl1"})
+        File.WriteAllText(Path.Combine(Work, "two", "c.fly"), "not a template")
+        ConvertInForm(Path.Combine(Work, "two"), True, form)
+        Assert.False(File.Exists(Path.Combine(NewFlyer, "a.fly")))
+        Assert.StartsWith("Template Has Failed to convert", form.Controls.Find("lblNewTemplatePath", True)(0).Text)
     End Sub
 
     <Fact>

@@ -214,6 +214,11 @@ Public Class DesignTests
                                  main.ToolStripCmbFlyerZoom.Text = "25"
                                  Assert.Empty(Watch(Sub() UI.Raise(main, "ToolStripCmbFlyerZoom_KeyDown", main.ToolStripCmbFlyerZoom, New KeyEventArgs(Keys.Enter))))
                                  Assert.Equal(24, main.lPageZoomFactor)
+                                 ' A page narrower but taller than the panel starts at the top of its scroll range, not above it.
+                                 main.ToolStripCmbFlyerZoom.Text = "20"
+                                 UI.Raise(main, "ToolStripCmbFlyerZoom_KeyDown", main.ToolStripCmbFlyerZoom, New KeyEventArgs(Keys.Enter))
+                                 Assert.True(main.PicPrintShotcut.Width < main.pnlInnerEnterData.Width And main.PicPrintShotcut.Height > main.pnlInnerEnterData.Height)
+                                 Assert.Equal(0, main.PicPrintShotcut.Top - main.pnlInnerEnterData.AutoScrollPosition.Y)
                                  main.ToolStripCmbFlyerZoom.SelectedItem = "200"
                                  main.pnlInnerEnterData.AutoScrollPosition = New Point(300, 0)
                                  UI.Raise(main, "pnlInnerEnterData_Scroll", main.pnlInnerEnterData, New ScrollEventArgs(ScrollEventType.ThumbPosition, 300, ScrollOrientation.HorizontalScroll))
@@ -248,6 +253,22 @@ Public Class DesignTests
                                   Assert.Empty(Watch(Sub() main.rdoRightAlign.Checked = True))
                                   Assert.Equal({"1", "5", "1", "90", "Hi", font, "Italic", "48", "Right", "10,20,30"}, {0, 2, 4, 5, 6, 7, 8, 9, 10, 11}.Select(Function(i) Tag(main, "label2")(i)))
                                   Assert.True(Item(main, "label2").Height > upright.Height)
+                              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelectingATextFillsTheEditorFromItsSavedValues()
+        Design("Event Flyer", Sub(main)
+                                  ' An empty shadow width reads as none.
+                                  Tag(main, "label1")(2) = ""
+                                  Assert.Empty(Watch(Sub() UI.Raise(main, "DynaClick", Item(main, "label1"))))
+                                  Assert.Equal("Your Event Title", main.txtUpdateText.Text)
+                                  ' A value the slider can't take is reported, and the text can still be edited.
+                                  UI.Raise(main, "DynaClick", Item(main, "pictureBox2"))
+                                  Tag(main, "label1")(5) = "999"
+                                  Assert.Contains(Watch(Sub() UI.Raise(main, "DynaClick", Item(main, "label1"))), Function(m) m.Contains("'999'"))
+                                  Assert.Empty(Watch(Sub() main.txtUpdateText.Text = "Hi"))
+                                  Assert.Equal("Hi", Tag(main, "label1")(6))
                               End Sub)
     End Sub
 
@@ -382,6 +403,8 @@ Public Class DesignTests
                                   Assert.Empty(Watch(Sub() UI.Raise(main, "DynaPreviewKeyDown", pb, New PreviewKeyDownEventArgs(Keys.Control Or Keys.Oemplus))))
                                   Assert.Equal(before.Height + 20, pb.Height)
                                   Assert.Equal(pb.Width & "X" & pb.Height, Tag(main, "pictureBox2")(15))
+                                  Assert.Empty(Watch(Sub() UI.Raise(main, "DynaPreviewKeyDown", pb, New PreviewKeyDownEventArgs(Keys.Control Or Keys.OemMinus))))
+                                  Assert.StartsWith(pb.Width & "X", pb.AccessibleName)
                                   Assert.Empty(Watch(Sub() UI.Raise(main, "DynaPreviewKeyDown", pb, New PreviewKeyDownEventArgs(Keys.Alt Or Keys.Right))))
                                   Assert.Equal("10", Tag(main, "pictureBox2")(5))
                                   Assert.Empty(Watch(Sub() UI.Raise(main, "DynaPreviewKeyDown", pb, New PreviewKeyDownEventArgs(Keys.Delete))))
@@ -434,10 +457,13 @@ Public Class DesignTests
                                   Assert.False(main.PasteToolStripMenuItem.Enabled)
                                   main.RClickMenu.Close()
                                   Assert.Empty(Watch(Sub() UI.Raise(main, "CopyToolStripMenuItem_Click")))
+                                  ' The paste is what was copied; the source keeps its name and later edits.
+                                  Slide(main, main.TrackImgShadow, 8)
                                   UI.Raise(main, "PicPrintShotcut_MouseMove", main.PicPrintShotcut, New MouseEventArgs(MouseButtons.None, 0, 20, 30, 0))
                                   Assert.Empty(Watch(Sub() UI.Raise(main, "PasteToolStripMenuItem_Click")))
                                   Assert.Equal(New Point(20, 30), Item(main, "pictureBox3").Location)
-                                  Assert.Equal("Picture_Copy1", Tag(main, "pictureBox3")(12))
+                                  Assert.Equal({"Picture_Copy1", "5"}, {Tag(main, "pictureBox3")(12), Tag(main, "pictureBox3")(2)})
+                                  Assert.Equal({"Picture", "8"}, {Tag(main, "pictureBox2")(12), Tag(main, "pictureBox2")(2)})
                                   Assert.NotNull(Item(main, "pictureBox3_Shade"))
                                   Assert.Equal(2, Working().Length)
 
@@ -454,6 +480,15 @@ Public Class DesignTests
                                   Assert.Empty(Watch(Sub() UI.Raise(main, "btnRemove_Click")))
                                   Assert.Equal({"label1", "pictureBox2", "pictureBox2_Shade"}, order().OrderBy(Function(n) n, StringComparer.Ordinal))
                                   Assert.Equal({"Picture2.png"}, Working())
+                                  ' With nothing left on the page, the menu's Copy copies nothing.
+                                  For Each name In {"label1", "pictureBox2"}
+                                      UI.Raise(main, "DynaClick", Item(main, name))
+                                      Watch(Sub() UI.Raise(main, "btnRemove_Click"))
+                                  Next
+                                  Assert.Empty(Watch(Sub() UI.Raise(main, "CopyMenu_Click")))
+                                  Assert.False(main.PasteMenu.Enabled)
+                                  ' A new text leaves the page with a layer to go Back from.
+                                  Watch(Sub() UI.Raise(main, "btnAddtext_Click"))
                               End Sub)
     End Sub
 
