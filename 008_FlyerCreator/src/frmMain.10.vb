@@ -531,10 +531,7 @@ Partial Public Class frmMain
                                 newPicbox.ImageLocation = Application.StartupPath & "\Blank.jpg"
 
                                 Dim bmpstreamTemp As New FileStream(Application.StartupPath & "\Blank.jpg", FileMode.Open)
-                                Dim bmp As Bitmap
-                                Using src As New Bitmap(bmpstreamTemp)
-                                    bmp = New Bitmap(src)
-                                End Using
+                                Dim bmp As Bitmap = BitmapCopy(bmpstreamTemp)
                                 bmpstreamTemp.Close()
                                 newPicbox.Image = bmp
 
@@ -561,10 +558,7 @@ Partial Public Class frmMain
                                 ' FileShare.Read lets other readers open the image while it is
                                 ' loaded.
                                 Dim bmpstream As New FileStream(ObjImagePath, FileMode.Open, FileAccess.Read, FileShare.Read)
-                                Dim bmp As Bitmap
-                                Using src As New Bitmap(bmpstream)
-                                    bmp = New Bitmap(src)
-                                End Using
+                                Dim bmp As Bitmap = BitmapCopy(bmpstream)
                                 newPicbox.Image = bmp
                                 bmpstream.Close()
 

@@ -494,9 +494,7 @@ Partial Public Class frmMain
                 strSelectedImage = Me.FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(TmpImgFileStr).Name
                 fs = New FileStream(strSelectedImage, FileMode.Open, FileAccess.Read, FileShare.Read)
 
-                Using src As New Bitmap(fs)
-                    bm = New Bitmap(src)
-                End Using
+                bm = BitmapCopy(fs)
 
                 img = bm
                 fs.Close()
@@ -512,9 +510,7 @@ Partial Public Class frmMain
 
                 fs1 = New FileStream(strSelectedImage, FileMode.Open, FileAccess.Read, FileShare.Read)
 
-                Using src As New Bitmap(fs1)
-                    bm1 = New Bitmap(src)
-                End Using
+                bm1 = BitmapCopy(fs1)
                 img = bm1
                 fs1.Close()
                 ' Bitmap pixels are treated as 300 dpi, then scaled by the zoom percent and the

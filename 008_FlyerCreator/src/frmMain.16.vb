@@ -440,6 +440,15 @@ Partial Class frmMain
     End Function
 
     ''' <summary>
+    ''' A copy of the picture in the stream, so the stream can be closed while the copy is in use.
+    ''' </summary>
+    Private Shared Function BitmapCopy(ByVal stream As Stream) As Bitmap
+        Using src As New Bitmap(stream)
+            Return New Bitmap(src)
+        End Using
+    End Function
+
+    ''' <summary>
     ''' Overlays the frame file named in arr(5), stretched to the picture's size, under the picture.
     ''' Without that file it returns the current picture box's image reloaded from ImageLocation.
     ''' Returns Nothing on error.
@@ -458,19 +467,13 @@ Partial Class frmMain
             ''Open the frame image from the file system
             If Not File.Exists(arr(5)) Then
                 stream = New FileStream(CurPicturebox.ImageLocation, FileMode.Open)
-                Dim bmp As Bitmap
-                Using src As New Bitmap(stream)
-                    bmp = New Bitmap(src)
-                End Using
+                Dim bmp As Bitmap = BitmapCopy(stream)
                 FrameImage = bmp
                 stream.Close()
             Else
                 ' FileShare.Read lets other readers open the frame file while it is being loaded.
                 stream = New FileStream(CType(arr(5), String), FileMode.Open, FileAccess.Read, FileShare.Read)
-                Dim bmp As Bitmap
-                Using src As New Bitmap(stream)
-                    bmp = New Bitmap(src)
-                End Using
+                Dim bmp As Bitmap = BitmapCopy(stream)
                 NewImageDirector = bmp
                 stream.Close()
                 g.DrawImage(NewImageDirector, r)

@@ -505,10 +505,7 @@ Partial Public Class frmMain
 
                         Dim fs As New IO.FileStream(CurPicturebox.ImageLocation, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                         ' The pixels are copied, so the picture does not depend on the stream closed below.
-                        Dim ImageFile As Bitmap
-                        Using src As New Bitmap(fs)
-                            ImageFile = New Bitmap(src)
-                        End Using
+                        Dim ImageFile As Bitmap = BitmapCopy(fs)
                         Dim img As Image = ImageFile
                         fs.Close()
 
@@ -607,10 +604,7 @@ Partial Public Class frmMain
 
                         Dim fs As New IO.FileStream(CurPicturebox.ImageLocation, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                         ' The pixels are copied, so the picture does not depend on the stream closed below.
-                        Dim ImageFile As Bitmap
-                        Using src As New Bitmap(fs)
-                            ImageFile = New Bitmap(src)
-                        End Using
+                        Dim ImageFile As Bitmap = BitmapCopy(fs)
                         Dim img As Image = ImageFile
                         fs.Close()
 

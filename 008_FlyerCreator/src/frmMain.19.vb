@@ -61,9 +61,7 @@ Partial Public Class frmMain
                 Dim ms As IO.FileStream = New IO.FileStream(CurPicturebox.ImageLocation, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                 Dim iCurimage As Bitmap
                 Dim currentImag As Image
-                Using src As New Bitmap(ms)
-                    iCurimage = New Bitmap(src)
-                End Using
+                iCurimage = BitmapCopy(ms)
                 currentImag = iCurimage
                 ms.Close()
                 If currentImag IsNot Nothing Then
@@ -493,9 +491,7 @@ Partial Public Class frmMain
                         Dim ms As IO.FileStream = New IO.FileStream(str, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                         Dim iCurimage As Bitmap
                         Dim currentImag As Image
-                        Using src As New Bitmap(ms)
-                            iCurimage = New Bitmap(src)
-                        End Using
+                        iCurimage = BitmapCopy(ms)
                         currentImag = iCurimage
                         ms.Close()
                         If System.IO.File.Exists(str) Then

@@ -59,10 +59,7 @@ Partial Public Class frmMain
                 File.Copy(OpenFileDialog1.FileName, FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(fnam).Name)
                 Dim MaskPath As String = FlyerWorkingPath & "\CurrentFlyer\" & My.Computer.FileSystem.GetFileInfo(fnam).Name
                 Dim fs As New System.IO.FileStream(CurPicturebox.ImageLocation, FileMode.Open, FileAccess.Read, FileShare.Read)
-                Dim bm As Bitmap
-                Using src As New Bitmap(fs)
-                    bm = New Bitmap(src)
-                End Using
+                Dim bm As Bitmap = BitmapCopy(fs)
                 Dim MaskImg As Image = bm
                 fs.Close()
 
