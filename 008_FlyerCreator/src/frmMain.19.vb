@@ -484,9 +484,6 @@ Partial Public Class frmMain
                     If cntrl.Length > 0 Then
                         Dim extRct As PictureBoxEx = cntrl(0)
                         CurPicturebox = extRct
-                        For i As Integer = 0 To 14
-                            extRct.Tag(i) = PasteArr(i)
-                        Next
 
                         Dim ms As IO.FileStream = New IO.FileStream(str, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                         Dim iCurimage As Bitmap
